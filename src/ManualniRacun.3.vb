@@ -359,7 +359,7 @@ Partial Public Class ManualniRacun
     ''' Only ASCII digits and backspace get through. Enter moves focus first, but char 13 fails the
     ''' digit test below, so the Enter keypress itself is also marked Handled.
     ''' </summary>
-    Private Sub TxtBrRac_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub TxtBrRac_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtBrRac.KeyPress
 
         If Asc(e.KeyChar) = 13 Then TxtNazivRadnika.Focus()
 
@@ -377,13 +377,13 @@ Partial Public Class ManualniRacun
 
     End Sub
 
-    Private Sub TxtNazivRadnika_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub TxtNazivRadnika_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtNazivRadnika.KeyPress
         If (Asc(e.KeyChar)) = 13 Then
             SetFocus()
         End If
     End Sub
 
-    Private Sub TxtBrKasa_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub TxtBrKasa_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtBrKasa.KeyPress
 
         ' Enter jumps to the buyer id. As in TxtBrRac, Enter then fails the digit check and is
         ' swallowed.
@@ -399,31 +399,31 @@ Partial Public Class ManualniRacun
 
     End Sub
 
-    Private Sub TxtKupacId_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub TxtKupacId_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtKupacId.KeyPress
         If (Asc(e.KeyChar)) = 13 Then
             TxtKupacDoc.Focus()
         End If
     End Sub
 
-    Private Sub TxtKupacDoc_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub TxtKupacDoc_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtKupacDoc.KeyPress
         If (Asc(e.KeyChar)) = 13 Then
             TxtRefDocBr.Focus()
         End If
     End Sub
 
-    Private Sub TxtRefDocBr_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub TxtRefDocBr_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtRefDocBr.KeyPress
         If (Asc(e.KeyChar)) = 13 Then
             DateTimePickerRefDocDt.Focus()
         End If
     End Sub
 
-    Private Sub DateTimePickerRefDocDt_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub DateTimePickerRefDocDt_KeyPress(sender As Object, e As KeyPressEventArgs) Handles DateTimePickerRefDocDt.KeyPress
         If (Asc(e.KeyChar)) = 13 Then
             SetFocus()
         End If
     End Sub
 
-    Private Sub TxtBarkod_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub TxtBarkod_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtBarkod.KeyPress
 
         If Asc(e.KeyChar) = 13 Then
 
@@ -447,7 +447,7 @@ Partial Public Class ManualniRacun
 
     End Sub
 
-    Private Sub TxtNaziv_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub TxtNaziv_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtNaziv.KeyPress
 
         If Asc(e.KeyChar) = 13 Then
             TxtJcena.Focus()
@@ -455,7 +455,7 @@ Partial Public Class ManualniRacun
 
     End Sub
 
-    Private Sub TxtJcena_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub TxtJcena_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtJcena.KeyPress
 
         ' Enter moves to the quantity field. Char 13 is not in [0-9.,], so the keypress is then
         ' marked Handled.
@@ -476,7 +476,7 @@ Partial Public Class ManualniRacun
 
     End Sub
 
-    Private Sub Txtkol_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub Txtkol_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Txtkol.KeyPress
 
         If Asc(e.KeyChar) = 13 Then
 
@@ -506,7 +506,7 @@ Partial Public Class ManualniRacun
     ''' This payment field, TxtVirman and TxtVoucer share the same rule. Enter goes to the fiscalize
     ''' button, and only digits, separators and backspace are accepted.
     ''' </summary>
-    Private Sub TxtGotovina_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub TxtGotovina_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtGotovina.KeyPress
 
         If Asc(e.KeyChar) = 13 Then
             BtnNaplati.Focus()
@@ -521,7 +521,7 @@ Partial Public Class ManualniRacun
         End If
     End Sub
 
-    Private Sub TxtVirman_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub TxtVirman_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtVirman.KeyPress
 
         If Asc(e.KeyChar) = 13 Then
             BtnNaplati.Focus()
@@ -536,7 +536,7 @@ Partial Public Class ManualniRacun
         End If
     End Sub
 
-    Private Sub TxtVoucer_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub TxtVoucer_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtVoucer.KeyPress
 
         If Asc(e.KeyChar) = 13 Then
             BtnNaplati.Focus()

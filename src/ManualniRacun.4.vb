@@ -3,7 +3,7 @@ Imports System.Text.RegularExpressions
 Partial Public Class ManualniRacun
     Inherits System.Windows.Forms.Form
 
-    Private Sub TxtDrugi_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub TxtDrugi_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtDrugi.KeyPress
         ' Enter moves focus to the pay button. The key itself is then suppressed, since it is not
         ' a digit or separator.
         If Asc(e.KeyChar) = 13 Then
@@ -23,7 +23,7 @@ Partial Public Class ManualniRacun
         End If
     End Sub
 
-    Private Sub TxtKartica_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub TxtKartica_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtKartica.KeyPress
         If Asc(e.KeyChar) = 13 Then
             BtnNaplati.Focus()
         End If
@@ -38,7 +38,7 @@ Partial Public Class ManualniRacun
         End If
     End Sub
 
-    Private Sub TxtCek_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub TxtCek_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtCek.KeyPress
         If Asc(e.KeyChar) = 13 Then
             BtnNaplati.Focus()
         End If
@@ -53,7 +53,7 @@ Partial Public Class ManualniRacun
         End If
     End Sub
 
-    Private Sub TxtInstant_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtAvans.KeyPress
+    Private Sub TxtInstant_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtAvans.KeyPress, TxtInstant.KeyPress
         If Asc(e.KeyChar) = 13 Then
             BtnNaplati.Focus()
         End If
@@ -68,7 +68,7 @@ Partial Public Class ManualniRacun
         End If
     End Sub
 
-    Private Sub CheckGotovina_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckGotovina_CheckedChanged(sender As Object, e As EventArgs) Handles CheckGotovina.CheckedChanged
         If CheckGotovina.Checked Then
             TxtGotovina.ReadOnly = False
             TxtGotovina.BackColor = Color.White
@@ -85,7 +85,7 @@ Partial Public Class ManualniRacun
         End If
     End Sub
 
-    Private Sub CheckKartica_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckKartica_CheckedChanged(sender As Object, e As EventArgs) Handles CheckKartica.CheckedChanged
         If CheckKartica.Checked Then
             TxtKartica.ReadOnly = False
             TxtKartica.BackColor = Color.White
@@ -98,7 +98,7 @@ Partial Public Class ManualniRacun
             TxtKartica.BackColor = Color.WhiteSmoke
         End If
     End Sub
-    Private Sub CheckVirman_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckVirman_CheckedChanged(sender As Object, e As EventArgs) Handles CheckVirman.CheckedChanged
         If CheckVirman.Checked Then
             TxtVirman.ReadOnly = False
             TxtVirman.BackColor = Color.White
@@ -109,7 +109,7 @@ Partial Public Class ManualniRacun
             TxtVirman.BackColor = Color.WhiteSmoke
         End If
     End Sub
-    Private Sub CheckCek_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckCek_CheckedChanged(sender As Object, e As EventArgs) Handles CheckCek.CheckedChanged
         If CheckCek.Checked Then
             TxtCek.ReadOnly = False
             TxtCek.BackColor = Color.White
@@ -120,7 +120,7 @@ Partial Public Class ManualniRacun
             TxtCek.BackColor = Color.WhiteSmoke
         End If
     End Sub
-    Private Sub CheckVoucer_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckVoucer_CheckedChanged(sender As Object, e As EventArgs) Handles CheckVoucer.CheckedChanged
         If CheckVoucer.Checked Then
             TxtVoucer.ReadOnly = False
             TxtVoucer.BackColor = Color.White
@@ -131,7 +131,7 @@ Partial Public Class ManualniRacun
             TxtVoucer.BackColor = Color.WhiteSmoke
         End If
     End Sub
-    Private Sub CheckInstant_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckInstant_CheckedChanged(sender As Object, e As EventArgs) Handles CheckInstant.CheckedChanged
         If CheckInstant.Checked Then
             TxtInstant.ReadOnly = False
             TxtInstant.BackColor = Color.White
@@ -142,7 +142,7 @@ Partial Public Class ManualniRacun
             TxtInstant.BackColor = Color.WhiteSmoke
         End If
     End Sub
-    Private Sub CheckDrugi_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckDrugi_CheckedChanged(sender As Object, e As EventArgs) Handles CheckDrugi.CheckedChanged
         If CheckDrugi.Checked Then
             TxtDrugi.ReadOnly = False
             TxtDrugi.BackColor = Color.White
@@ -153,36 +153,36 @@ Partial Public Class ManualniRacun
             TxtDrugi.BackColor = Color.WhiteSmoke
         End If
     End Sub
-    Private Sub TxtBrRac_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TxtBrRac_TextChanged(sender As Object, e As EventArgs) Handles TxtBrRac.TextChanged
         ' Typing replaces the pink validation highlight with the field's normal color. The other
         ' TextChanged handlers below do the same.
         TxtBrRac.BackColor = Color.Snow
     End Sub
-    Private Sub TxtKupacId_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TxtKupacId_TextChanged(sender As Object, e As EventArgs) Handles TxtKupacId.TextChanged
         TxtKupacId.BackColor = Color.White
     End Sub
-    Private Sub TxtRefDocBr_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TxtRefDocBr_TextChanged(sender As Object, e As EventArgs) Handles TxtRefDocBr.TextChanged
         TxtRefDocBr.BackColor = Color.White
     End Sub
-    Private Sub TxtKupacDoc_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TxtKupacDoc_TextChanged(sender As Object, e As EventArgs) Handles TxtKupacDoc.TextChanged
         TxtKupacDoc.BackColor = Color.White
     End Sub
-    Private Sub TxtBarkod_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TxtBarkod_TextChanged(sender As Object, e As EventArgs) Handles TxtBarkod.TextChanged
         TxtBarkod.BackColor = Color.White
     End Sub
-    Private Sub TxtNaziv_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TxtNaziv_TextChanged(sender As Object, e As EventArgs) Handles TxtNaziv.TextChanged
         TxtNaziv.BackColor = Color.Snow
     End Sub
-    Private Sub TxtJcena_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TxtJcena_TextChanged(sender As Object, e As EventArgs) Handles TxtJcena.TextChanged
         TxtJcena.BackColor = Color.White
     End Sub
-    Private Sub Txtkol_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Txtkol_TextChanged(sender As Object, e As EventArgs) Handles Txtkol.TextChanged
         Txtkol.BackColor = Color.Snow
     End Sub
-    Private Sub TxtLabels_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TxtLabels_TextChanged(sender As Object, e As EventArgs) Handles TxtLabels.TextChanged
         TxtLabels.BackColor = Color.Snow
     End Sub
-    Private Sub BtnAddArt_Click(sender As Object, e As EventArgs)
+    Private Sub BtnAddArt_Click(sender As Object, e As EventArgs) Handles BtnAddArt.Click
         DodajArtikla()
         DataArtikla.ClearSelection()
     End Sub
@@ -316,7 +316,7 @@ Partial Public Class ManualniRacun
             End Using
         End If
     End Sub
-    Private Sub BtnDelArt_Click(sender As Object, e As EventArgs)
+    Private Sub BtnDelArt_Click(sender As Object, e As EventArgs) Handles BtnDelArt.Click
         If Not CheckDataArticleTable() Then
             Return
         End If

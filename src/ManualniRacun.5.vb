@@ -387,7 +387,7 @@ Partial Public Class ManualniRacun
 
     End Sub
 
-    Private Sub RBAvans_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub RBAvans_CheckedChanged(sender As Object, e As EventArgs) Handles RBAvans.CheckedChanged
         If RBAvans.Checked = True Then
             TxtDatAvans.ReadOnly = False
             TxtDatAvans.BackColor = Color.White
@@ -489,8 +489,8 @@ Partial Public Class ManualniRacun
             ' InvoiceType holds two letters: the last is the transaction kind and the first is the
             ' invoice kind. The letters compared below are Cyrillic, so retyping them on a Latin
             ' keyboard would break every match even though they look the same.
-            Dim InvType As String = Right(FormTransfer.InvoiceType, 1)
-            Dim InvTypeKyr As String = Left(FormTransfer.InvoiceType, 1)
+            Dim InvType As String = Strings.Right(FormTransfer.InvoiceType, 1)
+            Dim InvTypeKyr As String = Strings.Left(FormTransfer.InvoiceType, 1)
 
             Dim Copy As Boolean = False
             If RBObuka.Checked Then
@@ -624,7 +624,7 @@ Partial Public Class ManualniRacun
         End If
     End Sub
 
-    Private Sub TxtNazivRadnika_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TxtNazivRadnika_TextChanged(sender As Object, e As EventArgs) Handles TxtNazivRadnika.TextChanged
         If Not TextConversion.ContainsCyrillicOrSerbian(TxtNazivRadnika.Text) Then
             TxtNazivRadnika.BackColor = Color.White
         Else
@@ -635,7 +635,7 @@ Partial Public Class ManualniRacun
     ''' <summary>
     ''' Only warns; leaving the field with such letters is not blocked.
     ''' </summary>
-    Private Sub TxtNazivRadnika_Leave(sender As Object, e As EventArgs)
+    Private Sub TxtNazivRadnika_Leave(sender As Object, e As EventArgs) Handles TxtNazivRadnika.Leave
         If TextConversion.ContainsCyrillicOrSerbian(TxtNazivRadnika.Text) Then
             MessageBox.Show($"{TextConversion.Translate("Molimo unesite ime blagajnika alfanumeričkim znakovima ili latiničnim slovima engleskog alfabeta, bez srpskih simbola kao što su 'č', 'ć', 'š', 'đ' i 'ž', jer generator", Nothing)} QR {TextConversion.Translate("koda samo tako može da ga obradi.", Nothing)}", TextConversion.Translate("Latinična slova za ime blagajnika", Nothing), MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End If
@@ -657,22 +657,22 @@ Partial Public Class ManualniRacun
 
     End Sub
 
-    Private Sub RBPromet_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub RBPromet_CheckedChanged(sender As Object, e As EventArgs) Handles RBPromet.CheckedChanged
         DatePickerAvailablity()
 
     End Sub
 
-    Private Sub RBPred_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub RBPred_CheckedChanged(sender As Object, e As EventArgs) Handles RBPred.CheckedChanged
         DatePickerAvailablity()
 
     End Sub
 
-    Private Sub RBKopija_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub RBKopija_CheckedChanged(sender As Object, e As EventArgs) Handles RBKopija.CheckedChanged
         DatePickerAvailablity()
 
     End Sub
 
-    Private Sub RBObuka_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub RBObuka_CheckedChanged(sender As Object, e As EventArgs) Handles RBObuka.CheckedChanged
         DatePickerAvailablity()
 
     End Sub

@@ -3,37 +3,37 @@ Imports System.IO
 Partial Public Class ManualniRacun
     Inherits Form
 
-    Private Sub TxtGotovina_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TxtGotovina_TextChanged(sender As Object, e As EventArgs) Handles TxtGotovina.TextChanged
 
         IsValidSum()
     End Sub
 
-    Private Sub TxtVirman_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TxtVirman_TextChanged(sender As Object, e As EventArgs) Handles TxtVirman.TextChanged
 
         IsValidSum()
     End Sub
 
-    Private Sub TxtVoucer_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TxtVoucer_TextChanged(sender As Object, e As EventArgs) Handles TxtVoucer.TextChanged
 
         IsValidSum()
     End Sub
 
-    Private Sub TxtDrugi_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TxtDrugi_TextChanged(sender As Object, e As EventArgs) Handles TxtDrugi.TextChanged
 
         IsValidSum()
     End Sub
 
-    Private Sub TxtKartica_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TxtKartica_TextChanged(sender As Object, e As EventArgs) Handles TxtKartica.TextChanged
 
         IsValidSum()
     End Sub
 
-    Private Sub TxtCek_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TxtCek_TextChanged(sender As Object, e As EventArgs) Handles TxtCek.TextChanged
 
         IsValidSum()
     End Sub
 
-    Private Sub TxtInstant_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TxtInstant_TextChanged(sender As Object, e As EventArgs) Handles TxtInstant.TextChanged
 
         IsValidSum()
     End Sub

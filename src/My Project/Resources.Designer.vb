@@ -1,0 +1,32 @@
+Namespace My.Resources
+
+    ''' <summary>
+    ''' The program's images, from My Project/Resources.resx.
+    ''' </summary>
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute()>
+    Friend Module Resources
+
+        Private resourceMan As Global.System.Resources.ResourceManager
+
+        Friend ReadOnly Property ResourceManager() As Global.System.Resources.ResourceManager
+            Get
+                If resourceMan Is Nothing Then
+                    resourceMan = New Global.System.Resources.ResourceManager("KasaMiddle.Resources", GetType(Resources).Assembly)
+                End If
+                Return resourceMan
+            End Get
+        End Property
+
+        Friend ReadOnly Property icons8_folder_48() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("icons8_folder_48"), System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property icons8_opened_folder_48() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("icons8_opened_folder_48"), System.Drawing.Bitmap)
+            End Get
+        End Property
+    End Module
+End Namespace
