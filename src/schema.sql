@@ -3,7 +3,7 @@ CREATE TABLE IF NOT EXISTS Sifar (
     Barkod TEXT,
     Naziv TEXT NOT NULL,
     Jmere TEXT,
-    Jcena REAL,
+    Jcena DOUBLE, -- not REAL: Mono.Data.Sqlite reads REAL columns as Single
     Oznake TEXT
 );
 CREATE TABLE IF NOT EXISTS Klijenti (
