@@ -18,7 +18,7 @@ CREATE TABLE IF NOT EXISTS Racuni (
     BrojRacuna TEXT NOT NULL,
     Oznaka TEXT NOT NULL,
     PfrVreme TEXT NOT NULL,
-    Iznos REAL NOT NULL,
+    Iznos DOUBLE NOT NULL,
     Zahtev TEXT NOT NULL,
     Odgovor TEXT NOT NULL
 );
