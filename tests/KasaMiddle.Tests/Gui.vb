@@ -11,7 +11,10 @@ Imports System.Threading
 ''' </summary>
 Public Module Gui
 
-    Public Const PfrPort As Integer = 7090
+    ''' <summary>
+    ''' The stand-in's port: PFR_TEST_PORT, else 7090.
+    ''' </summary>
+    Public ReadOnly PfrPort As Integer = CInt(If(Environment.GetEnvironmentVariable("PFR_TEST_PORT"), "7090"))
     Public ReadOnly PfrAddress As String = "http://127.0.0.1:" & PfrPort & "/"
     ''' <summary>
     ''' Captions of the modal windows answered in this test, in order; "!" marks an unexpected one.
