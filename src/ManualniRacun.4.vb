@@ -308,9 +308,9 @@ Partial Public Class ManualniRacun
                     DataArtikla.SelectedRows(0).Cells(2).Value = mod_Art.Jcena
                     DataArtikla.SelectedRows(0).Cells(3).Value = mod_Art.Quantity
                     DataArtikla.SelectedRows(0).Cells(4).Value = mod_Art.Labels
-                    ' The line total is recomputed from the dialog's price and quantity before the
-                    ' receipt is totalled again.
-                    DataArtikla.SelectedRows(0).Cells(5).Value = mod_Art.Jcena * mod_Art.Quantity
+                    ' The line total is recomputed from the dialog's price and quantity, rounded as
+                    ' DodajArtikla rounds it, before the receipt is totalled again.
+                    DataArtikla.SelectedRows(0).Cells(5).Value = Math.Round(mod_Art.Jcena * mod_Art.Quantity, 2, MidpointRounding.AwayFromZero)
                     CalcTotal()
                 End If
             End Using
