@@ -50,16 +50,16 @@ Public Class ModifyArticleTests
                 Answer(Sub(f)
                            Dim dialog = DirectCast(f, ArtMod)
                            shown = {dialog.TxtNaziv.Text, dialog.TxtJcena.Text, dialog.TxtKol.Text, dialog.TxtLabels.Text}
-                           dialog.TxtJcena.Text = "20"
-                           dialog.TxtKol.Text = "2,5"
+                           dialog.TxtJcena.Text = "99,9"
+                           dialog.TxtKol.Text = "3"
                            dialog.BtnOK.PerformClick()
                        End Sub)
                 racun.BtnModifyArt.PerformClick()
 
                 Assert.Equal({"Modifikacija unetog proizvoda"}, Seen)
                 Assert.Equal({"Hleb/kom", "12,5", "3", "Ђ"}, shown)
-                Assert.Equal({"Hleb/kom|20|2,5|Ђ|50", "Mleko/kom|100|1|Ђ|100"}, Rows(racun))
-                Assert.Equal("150,00", racun.TxtUkupNapl.Text)
+                Assert.Equal({"Hleb/kom|99,9|3|Ђ|299,7", "Mleko/kom|100|1|Ђ|100"}, Rows(racun))
+                Assert.Equal("399,70", racun.TxtUkupNapl.Text)
             End Sub)
     End Sub
 
