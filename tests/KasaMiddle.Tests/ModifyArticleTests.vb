@@ -59,6 +59,7 @@ Public Class ModifyArticleTests
                 Assert.Equal({"Modifikacija unetog proizvoda"}, Seen)
                 Assert.Equal({"Hleb/kom", "12,5", "3", "Ђ"}, shown)
                 Assert.Equal({"Hleb/kom|99,9|3|Ђ|299,7", "Mleko/kom|100|1|Ђ|100"}, Rows(racun))
+                Assert.Equal(299.7, CDbl(racun.DataArtikla.Rows(0).Cells(5).Value))
                 Assert.Equal("399,70", racun.TxtUkupNapl.Text)
             End Sub)
     End Sub
