@@ -43,7 +43,6 @@ Public Class Main
     End Function
 
     Private Sub Main_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Text = Translate("KasaMiddle")
         BtnIzdavanje.Text = Translate("Izdavanje računa")
         BackColor = AppSettings.MainBackgrColor
         ForeColor = AppSettings.MainForeColor
