@@ -7,10 +7,12 @@ cd "$(dirname "$0")/.."
 bash scripts/setup.sh
 bash stubs/printer.sh >/dev/null
 if [ -z "${DISPLAY:-}" ]; then
-    Xvfb :97 -screen 0 1280x1024x24 >/dev/null 2>&1 &
+    display=97
+    while [ -e /tmp/.X$display-lock ]; do display=$((display + 1)); done
+    Xvfb :$display -screen 0 1280x1024x24 >/dev/null 2>&1 &
     xvfb=$!
     trap 'kill $xvfb' EXIT
-    export DISPLAY=:97
+    export DISPLAY=:$display
     sleep 1
 fi
 cd tests/KasaMiddle.Tests/bin/Debug/net48
