@@ -15,15 +15,6 @@ Public Class CatalogueTests
     End Function
 
     ''' <summary>
-    ''' The invoice window, with the demo notice it answered left out of Seen.
-    ''' </summary>
-    Private Shared Function OpenWindow() As ManualniRacun
-        Dim racun As ManualniRacun = OpenInvoiceWindow()
-        Seen.Clear()
-        Return racun
-    End Function
-
-    ''' <summary>
     ''' Clicks "Artikli" in the invoice window and returns the catalogue it opens.
     ''' </summary>
     Private Shared Function OpenCatalogue(racun As ManualniRacun) As SifarShow
@@ -72,7 +63,7 @@ Public Class CatalogueTests
     <Fact>
     Public Sub BarcodeEnterFillsTheCatalogueArticleAndAddsTheRow()
         Run(Sub()
-                Dim racun As ManualniRacun = OpenWindow()
+                Dim racun As ManualniRacun = OpenInvoiceWindowPastNotice()
                 Dim barkod As String = NewBarcode()
                 Dim catalogue As SifarShow = OpenCatalogue(racun)
                 FillArticle(catalogue, barkod, "Jogurt", "kom", "89,9", 1, 0)
@@ -98,7 +89,7 @@ Public Class CatalogueTests
     <Fact>
     Public Sub UnknownBarcodeAddsNoRow()
         Run(Sub()
-                Dim racun As ManualniRacun = OpenWindow()
+                Dim racun As ManualniRacun = OpenInvoiceWindowPastNotice()
                 Dim known As String = NewBarcode()
                 Dim catalogue As SifarShow = OpenCatalogue(racun)
                 FillArticle(catalogue, known, "Sok", "l", "120", 0)
@@ -121,7 +112,7 @@ Public Class CatalogueTests
     <Fact>
     Public Sub PickInCatalogueFillsTheEntryFields()
         Run(Sub()
-                Dim racun As ManualniRacun = OpenWindow()
+                Dim racun As ManualniRacun = OpenInvoiceWindowPastNotice()
                 Dim picked As String = NewBarcode()
                 Dim catalogue As SifarShow = OpenCatalogue(racun)
                 FillArticle(catalogue, picked, "Kafa mlevena", "kg", "1234,5", 2)
@@ -148,7 +139,7 @@ Public Class CatalogueTests
     <Fact>
     Public Sub ArticleSavedInCatalogueIsFoundByBarcodeAfterReopening()
         Run(Sub()
-                Dim racun As ManualniRacun = OpenWindow()
+                Dim racun As ManualniRacun = OpenInvoiceWindowPastNotice()
                 Dim barkod As String = NewBarcode()
                 Dim catalogue As SifarShow = OpenCatalogue(racun)
                 FillArticle(catalogue, barkod, "Brašno", "kg", "75,5", 1)
@@ -175,7 +166,7 @@ Public Class CatalogueTests
     <Fact>
     Public Sub CatalogueSavesOnlyAnArticleWithNameAndPrice()
         Run(Sub()
-                Dim racun As ManualniRacun = OpenWindow()
+                Dim racun As ManualniRacun = OpenInvoiceWindowPastNotice()
                 Dim barkod As String = NewBarcode()
                 Dim catalogue As SifarShow = OpenCatalogue(racun)
 
@@ -209,7 +200,7 @@ Public Class CatalogueTests
     <Fact>
     Public Sub ChosenClientFillsClientBoxAndBuyerIdAndCanBeCleared()
         Run(Sub()
-                Dim racun As ManualniRacun = OpenWindow()
+                Dim racun As ManualniRacun = OpenInvoiceWindowPastNotice()
                 Dim pib As String = NewBarcode().Substring(4)
                 Dim naziv As String = "Kupac " & pib
                 Answer(Sub(form)
@@ -249,7 +240,7 @@ Public Class CatalogueTests
     <Fact>
     Public Sub ClientPickerAddsOnlyWithNameAndPibAndChoosesTheAddedClient()
         Run(Sub()
-                Dim racun As ManualniRacun = OpenWindow()
+                Dim racun As ManualniRacun = OpenInvoiceWindowPastNotice()
                 Dim pib As String = NewBarcode().Substring(4)
                 ' The warning opens from the picker's own message loop, not from this handler.
                 Answer(Sub(form)

@@ -109,6 +109,18 @@ Public Module Gui
     End Function
 
     ''' <summary>
+    ''' The invoice window with only the demo notice answered, and that notice left out of Seen,
+    ''' so Seen holds what the test does next.
+    ''' </summary>
+    Public Function OpenInvoiceWindowPastNotice() As ManualniRacun
+        Dim racun As ManualniRacun = OpenInvoiceWindow()
+        Assert.Equal(1, Seen.Count)
+        Assert.DoesNotContain(Seen, Function(caption) caption.StartsWith("!"))
+        Seen.Clear()
+        Return racun
+    End Function
+
+    ''' <summary>
     ''' Types one key into a control, as its KeyPress handlers see it.
     ''' </summary>
     Public Sub Press(control As Control, key As Char)

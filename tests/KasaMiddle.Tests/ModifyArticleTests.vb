@@ -4,17 +4,6 @@
 ''' </summary>
 Public Class ModifyArticleTests
 
-    ''' <summary>
-    ''' Opens the invoice window and forgets the demo notice it answered, so Seen holds what follows.
-    ''' </summary>
-    Private Shared Function Open() As ManualniRacun
-        Dim racun As ManualniRacun = OpenInvoiceWindow()
-        Assert.Equal(1, Seen.Count)
-        Assert.DoesNotContain(Seen, Function(caption) caption.StartsWith("!"))
-        Seen.Clear()
-        Return racun
-    End Function
-
     Private Shared Sub AddArticle(racun As ManualniRacun, naziv As String, jcena As String, kol As String)
         racun.TxtNaziv.Text = naziv
         racun.TxtJmere.Text = "kom"
@@ -42,7 +31,7 @@ Public Class ModifyArticleTests
     <Fact>
     Public Sub ModifyingPriceAndQuantityTotalsTheRowAndTheReceiptAgain()
         Run(Sub()
-                Dim racun As ManualniRacun = Open()
+                Dim racun As ManualniRacun = OpenInvoiceWindowPastNotice()
                 AddArticle(racun, "Hleb", "12,5", "3")
                 AddArticle(racun, "Mleko", "100", "1")
                 SelectRow(racun, 0)
@@ -67,7 +56,7 @@ Public Class ModifyArticleTests
     <Fact>
     Public Sub CancelLeavesTheRowAndTotalAsTheyWere()
         Run(Sub()
-                Dim racun As ManualniRacun = Open()
+                Dim racun As ManualniRacun = OpenInvoiceWindowPastNotice()
                 AddArticle(racun, "Sir", "450", "2")
                 SelectRow(racun, 0)
                 Answer(Sub(f)
@@ -88,7 +77,7 @@ Public Class ModifyArticleTests
     <Fact>
     Public Sub OkWithAnEmptyInvalidOrZeroPriceOrQuantityKeepsTheDialogOpen()
         Run(Sub()
-                Dim racun As ManualniRacun = Open()
+                Dim racun As ManualniRacun = OpenInvoiceWindowPastNotice()
                 AddArticle(racun, "Jaja", "15", "10")
                 SelectRow(racun, 0)
                 Dim stayedOpen As New List(Of String)
@@ -117,7 +106,7 @@ Public Class ModifyArticleTests
     <Fact>
     Public Sub ModifyAndDeleteWithAnEmptyTableOrNoSelectedRowShowTheirMessagesAndChangeNothing()
         Run(Sub()
-                Dim racun As ManualniRacun = Open()
+                Dim racun As ManualniRacun = OpenInvoiceWindowPastNotice()
                 Dim shown As New List(Of String)
                 For i As Integer = 1 To 4
                     Answer(Sub(f)
@@ -146,7 +135,7 @@ Public Class ModifyArticleTests
     <Fact>
     Public Sub DeletingTheSelectedRowAfterYesRemovesItAndTotalsAgain()
         Run(Sub()
-                Dim racun As ManualniRacun = Open()
+                Dim racun As ManualniRacun = OpenInvoiceWindowPastNotice()
                 AddArticle(racun, "Čaj", "80", "1")
                 AddArticle(racun, "Med", "700", "1")
                 AddArticle(racun, "Limun", "25", "4")
