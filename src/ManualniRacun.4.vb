@@ -622,8 +622,9 @@ Partial Public Class ManualniRacun
         Catch ex As Exception
 
         End Try
-        ' The advance counts toward payment like any other method.
-        SumIsValid = ValueGotovina + ValueKartica + ValueVirman + ValueVoucer + ValueInstant + ValueDrugi + ValueCek + ValueAvans
+        ' The advance counts toward payment like any other method. The sum is rounded to two
+        ' decimals, as the total is, so that 10,10 + 20,20 equals 30,30 exactly.
+        SumIsValid = Math.Round(ValueGotovina + ValueKartica + ValueVirman + ValueVoucer + ValueInstant + ValueDrugi + ValueCek + ValueAvans, 2)
         ' Underpayment is invalid whatever the receipt type. Overpayment is allowed only for sales
         ' with cash, where it becomes change.
         If SumIsValid < ValueUkupNapl Then

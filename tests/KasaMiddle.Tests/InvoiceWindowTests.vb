@@ -147,6 +147,16 @@ Public Class InvoiceWindowTests
                 Assert.False(racun.CashBackValueLabel.Visible)
                 racun.TxtGotovina.Text = "950"
                 Assert.True(racun.IsValidSum())
+
+                ' 10,10 + 20,20 is 30,299999999999997 as a Double, yet it pays 30,30 exactly.
+                Dim split As ManualniRacun = WindowWithArticle("30,30")
+                split.CheckKartica.Checked = True
+                split.TxtKartica.Text = "10,10"
+                split.CheckVoucer.Checked = True
+                split.TxtVoucer.Text = "20,20"
+                Assert.True(split.IsValidSum())
+                split.RBRefund.Checked = True
+                Assert.True(split.IsValidSum())
             End Sub)
     End Sub
 
