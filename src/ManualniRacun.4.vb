@@ -225,7 +225,7 @@ Partial Public Class ManualniRacun
     End Sub
     ''' <summary>
     ''' Checks every field instead of stopping at the first failure, so all bad fields turn pink at
-    ''' once. Only an exact zero price or quantity is rejected here.
+    ''' once. Only an exact zero or unreadable price or quantity is rejected here.
     ''' </summary>
     Public Function CheckArt() As Boolean
         Dim vrati As Boolean = True
@@ -242,7 +242,7 @@ Partial Public Class ManualniRacun
             vrati = False
         End If
         If TxtJcena.Text <> "" Then
-            If CType(TxtJcena.Text, Double) = 0 Then
+            If Not IsNumeric(TxtJcena.Text) OrElse CType(TxtJcena.Text, Double) = 0 Then
                 TxtJcena.BackColor = Color.Pink
                 vrati = False
             End If
@@ -252,7 +252,7 @@ Partial Public Class ManualniRacun
             vrati = False
         End If
         If Txtkol.Text <> "" Then
-            If CType(Txtkol.Text, Double) = 0 Then
+            If Not IsNumeric(Txtkol.Text) OrElse CType(Txtkol.Text, Double) = 0 Then
                 Txtkol.BackColor = Color.Pink
                 vrati = False
             End If
@@ -498,14 +498,14 @@ Partial Public Class ManualniRacun
                 CheckAvans.Checked = False
             End If
         End If
-        ' An advance needs a reference document number, a nonzero amount and a passing
+        ' An advance needs a reference document number, a readable nonzero amount and a passing
         ' CheckRefDocBr.
         If CheckAvans.Checked And Not TxtAvans.Text = "" Then
             If TxtRefDocBr.Text = "" Then
                 TxtRefDocBr.BackColor = Color.Pink
                 RezIsValid = False
             End If
-            If CType(TxtAvans.Text, Double) = 0 Then
+            If Not IsNumeric(TxtAvans.Text) OrElse CType(TxtAvans.Text, Double) = 0 Then
                 TxtAvans.BackColor = Color.Pink
                 RezIsValid = False
             End If

@@ -74,6 +74,12 @@ Public Class InvoiceWindowTests
                 Assert.Equal(Color.Pink, racun.TxtLabels.BackColor)
                 Assert.Equal(Color.Snow, racun.Txtkol.BackColor)
                 Assert.Equal(0, racun.DataArtikla.Rows.Count)
+
+                ' The key filter lets repeated separators through; such a price is marked, not read.
+                EnterArticle(racun, "Sok", "kom", "1,,2", "2", "Ђ")
+                racun.BtnAddArt.PerformClick()
+                Assert.Equal(Color.Pink, racun.TxtJcena.BackColor)
+                Assert.Equal(0, racun.DataArtikla.Rows.Count)
             End Sub)
     End Sub
 
@@ -184,6 +190,12 @@ Public Class InvoiceWindowTests
                 Assert.True(racun.IsValidRac())
                 racun.TxtRefDocBr.Text = "AAAAAAAA-BBBB-7"
                 Assert.False(racun.IsValidRac())
+
+                ' The key filter lets repeated separators through; such an advance is marked.
+                racun.TxtRefDocBr.Text = "AAAAAAAA-BBBBBBBB-7"
+                racun.TxtAvans.Text = "2,,0"
+                Assert.False(racun.IsValidRac())
+                Assert.Equal(Color.Pink, racun.TxtAvans.BackColor)
             End Sub)
     End Sub
 
