@@ -124,7 +124,7 @@ Public Class RacunPrintDoc
         ElseIf ORacun.businessName.Length > 79 And ORacun.businessName.Length < 120 Then
             Dim F40 As String = ORacun.businessName.Substring(0, 39)
             Dim R40 As String = ORacun.businessName.Substring(39, 39)
-            Dim Z40 As String = ORacun.businessName.Substring(79)
+            Dim Z40 As String = ORacun.businessName.Substring(78)
             e.Graphics.DrawString(F40, mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
             mFont10BalckHeight += mFontHeight
             e.Graphics.DrawString(R40, mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
@@ -134,8 +134,8 @@ Public Class RacunPrintDoc
         ElseIf ORacun.businessName.Length > 119 And ORacun.businessName.Length < 160 Then
             Dim F40 As String = ORacun.businessName.Substring(0, 39)
             Dim R40 As String = ORacun.businessName.Substring(39, 39)
-            Dim Z40 As String = ORacun.businessName.Substring(79, 39)
-            Dim P40 As String = ORacun.businessName.Substring(119)
+            Dim Z40 As String = ORacun.businessName.Substring(78, 39)
+            Dim P40 As String = ORacun.businessName.Substring(117)
             e.Graphics.DrawString(F40, mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
             mFont10BalckHeight += mFontHeight
             e.Graphics.DrawString(R40, mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
@@ -159,7 +159,7 @@ Public Class RacunPrintDoc
         ElseIf ORacun.locationName.Length > 79 And ORacun.locationName.Length < 120 Then
             Dim F40 As String = ORacun.locationName.Substring(0, 39)
             Dim R40 As String = ORacun.locationName.Substring(39, 39)
-            Dim Z40 As String = ORacun.locationName.Substring(79)
+            Dim Z40 As String = ORacun.locationName.Substring(78)
             e.Graphics.DrawString(F40, mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
             mFont10BalckHeight += mFontHeight
             e.Graphics.DrawString(R40, mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
@@ -169,8 +169,8 @@ Public Class RacunPrintDoc
         ElseIf ORacun.locationName.Length > 119 And ORacun.locationName.Length < 160 Then
             Dim F40 As String = ORacun.locationName.Substring(0, 39)
             Dim R40 As String = ORacun.locationName.Substring(39, 39)
-            Dim Z40 As String = ORacun.locationName.Substring(79, 39)
-            Dim P40 As String = ORacun.locationName.Substring(119)
+            Dim Z40 As String = ORacun.locationName.Substring(78, 39)
+            Dim P40 As String = ORacun.locationName.Substring(117)
             e.Graphics.DrawString(F40, mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
             mFont10BalckHeight += mFontHeight
             e.Graphics.DrawString(R40, mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)

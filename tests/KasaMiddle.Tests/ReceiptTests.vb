@@ -206,6 +206,17 @@ Public Class ReceiptTests
                 Assert.Matches("Картица\s+50,00", advance)
                 Assert.DoesNotContain("Повраћај", advance)
                 Assert.DoesNotContain("ПОДАЦИ КЛИЈЕНТА", advance)
+
+                ' A business name of 130 characters prints on four lines and a location name of
+                ' 100 on three, with no character lost between the lines.
+                name = Marker()
+                Dim longName As String = (name & String.Concat(Enumerable.Range(100, 60))).Substring(0, 130)
+                Dim answer As OdgovorModel = Signed("ОП", longName)
+                answer.locationName = String.Concat(Enumerable.Range(500, 40)).Substring(0, 100)
+                Dim page As List(Of String) = Tool("pdftotext", PrintWithText(New RacunPrintDoc(Invoice(IT.Training, TT.Sale, Payment(1, 350)), answer, New Bitmap(40, 40)), 800, name), "-").Split(ChrW(10)).Where(Function(line) line <> "").ToList()
+                Dim first As Integer = page.IndexOf(longName.Substring(0, 39))
+                Assert.Equal(longName, String.Concat(page.Skip(first).Take(4)))
+                Assert.Equal(answer.locationName, String.Concat(page.Skip(first + 4).Take(3)))
             End Sub)
     End Sub
 
