@@ -18,7 +18,7 @@ Partial Public Class ManualniRacun
         If TxtNazivRadnika.Text <> "" Then Req.cashier += TxtNazivRadnika.Text
 
         If TxtBrKasa.Text <> "" Then
-            If Req.cashier.Length > 1 Then
+            If Req.cashier.Length > 0 Then
                 Req.cashier += " / " & TxtBrKasa.Text
             Else
                 Req.cashier += TxtBrKasa.Text
