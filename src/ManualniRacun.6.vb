@@ -256,8 +256,8 @@ Partial Public Class ManualniRacun
                 DataArtikla.Rows.Add(data)
             Else
                 ' A line without at least three fields throws here, the caller shows its error
-                ' message, and lines already applied stay applied.
-                Dim parts As String() = line.Split("|"c)
+                ' message, and lines already applied stay applied. A text keeps any "|" it holds.
+                Dim parts As String() = line.Split({"|"c}, 3)
                 ' Names are searched through all nested containers; a renamed or removed control
                 ' is skipped.
                 Dim ctrl As Control = Me.Controls.Find(parts(0), True).FirstOrDefault()
