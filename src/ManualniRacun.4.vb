@@ -334,35 +334,36 @@ Partial Public Class ManualniRacun
         End If
     End Sub
     Private Sub BtnClient_Click(sender As Object, e As EventArgs) Handles BtnClient.Click
-        Dim clientPicker As New ClientsShow With {
+        Using clientPicker As New ClientsShow With {
             .FromMan = True
         }
-        ' The picker signals a choice with Yes, not OK.
-        If clientPicker.ShowDialog() = DialogResult.Yes Then
-            If clientPicker.SelectedClient IsNot Nothing Then
+            ' The picker signals a choice with Yes, not OK.
+            If clientPicker.ShowDialog() = DialogResult.Yes Then
+                If clientPicker.SelectedClient IsNot Nothing Then
 
-                ' Save user choice.
-                CurrentClient = clientPicker.SelectedClient
+                    ' Save user choice.
+                    CurrentClient = clientPicker.SelectedClient
 
-                ' Autofill transaction window data TextBoxes.
-                ClientTextBox.Text = String.Join(", ",
-                                New List(Of String) From {
-                                    CurrentClient.Naziv,
-                                    If(String.IsNullOrWhiteSpace(CurrentClient.Adresa), Nothing, CurrentClient.Adresa),
-                                    TextConversion.Translate("PIB/JMBG: ", Nothing) + CurrentClient.Pib,
-                                    If(String.IsNullOrWhiteSpace(CurrentClient.Mbr), Nothing, TextConversion.Translate("MBR: ", Nothing) + CurrentClient.Mbr)
-                                }.Where(Function(x) Not String.IsNullOrWhiteSpace(x)))
+                    ' Autofill transaction window data TextBoxes.
+                    ClientTextBox.Text = String.Join(", ",
+                                    New List(Of String) From {
+                                        CurrentClient.Naziv,
+                                        If(String.IsNullOrWhiteSpace(CurrentClient.Adresa), Nothing, CurrentClient.Adresa),
+                                        TextConversion.Translate("PIB/JMBG: ", Nothing) + CurrentClient.Pib,
+                                        If(String.IsNullOrWhiteSpace(CurrentClient.Mbr), Nothing, TextConversion.Translate("MBR: ", Nothing) + CurrentClient.Mbr)
+                                    }.Where(Function(x) Not String.IsNullOrWhiteSpace(x)))
 
-                TxtKupacId.Text = CurrentClient.Pib
+                    TxtKupacId.Text = CurrentClient.Pib
 
-                MessageBox.Show(TextConversion.Translate("Molim vas odredite tip identifikacije (PIB ili JMBG) kupca, odnosno klijenta.", Nothing),
-                                TextConversion.Translate("Izbor tipa identifikacije klijenta", Nothing), MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(TextConversion.Translate("Molim vas odredite tip identifikacije (PIB ili JMBG) kupca, odnosno klijenta.", Nothing),
+                                    TextConversion.Translate("Izbor tipa identifikacije klijenta", Nothing), MessageBoxButtons.OK, MessageBoxIcon.Information)
 
-                ' Opens the ID type list so the cashier must choose PIB or JMBG for the filled ID.
-                CBIdSifra.DroppedDown = True
-                CBIdSifra.Select()
+                    ' Opens the ID type list so the cashier must choose PIB or JMBG for the filled ID.
+                    CBIdSifra.DroppedDown = True
+                    CBIdSifra.Select()
+                End If
             End If
-        End If
+        End Using
     End Sub
     Private Sub BtnExit_Click(sender As Object, e As EventArgs) Handles BtnExit.Click
         ' Reset the client data in the global object.

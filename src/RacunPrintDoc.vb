@@ -44,6 +44,8 @@ Public Class RacunPrintDoc
         ' ColumnAlign = 200, ColumnTotal = 95 + 52.5 - 5 = 142.5, which CInt rounds to even,
         ' giving 142. mFontHeight is re-read because mFont10 was replaced.
         If DefaultPageSettings.PaperSize.Width < 240 Then
+            mFont8.Dispose()
+            mFont10.Dispose()
             mFont8 = New Font("Arial", 7, FontStyle.Regular)
             mFont10 = New Font("Arial", 8, FontStyle.Regular)
             Column = CInt(DefaultPageSettings.PaperSize.Width / 2 - 5)
@@ -448,5 +450,9 @@ Public Class RacunPrintDoc
                 mFont10BalckHeight += mFont10.Height + 2
             End If
         End If
+        mFont8.Dispose()
+        mFont10.Dispose()
+        Sredina.Dispose()
+        CenterStr.Dispose()
     End Sub
 End Class
