@@ -39,7 +39,7 @@ Public Class RacunPrintDoc
         Dim ColumnTotal As Integer = CInt(Column + (ColumnAlign - Column) / 2)
         Dim mFontHeight As Integer = mFont10.Height
         ' Running vertical cursor for the whole page. Each row advances it by one line height.
-        Dim mFont10BalckHeight As Integer = 10
+        Dim CurrentY As Integer = 10
         ' Narrow paper gets smaller fonts and tighter columns. At width 200: Column = 95,
         ' ColumnAlign = 200, ColumnTotal = 95 + 52.5 - 5 = 142.5, which CInt rounds to even,
         ' giving 142. mFontHeight is re-read because mFont10 was replaced.
@@ -105,211 +105,211 @@ Public Class RacunPrintDoc
             FiskLabelTrans1 = "РЕФУНДАЦИЈА"
             IsRefund = True
         End If
-        Dim Sredina As New StringFormat()
+        Dim RightStr As New StringFormat()
         Dim CenterStr As New StringFormat()
-        Sredina.Alignment = StringAlignment.Far
+        RightStr.Alignment = StringAlignment.Far
         CenterStr.Alignment = StringAlignment.Center
-        e.Graphics.DrawString(FiskLabel, mFont10, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
-        mFont10BalckHeight += mFontHeight
-        mFont10BalckHeight += mFontHeight
-        e.Graphics.DrawString(ORacun.tin, mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
-        mFont10BalckHeight += mFontHeight
+        e.Graphics.DrawString(FiskLabel, mFont10, Brushes.Black, Column, CurrentY, CenterStr)
+        CurrentY += mFontHeight
+        CurrentY += mFontHeight
+        e.Graphics.DrawString(ORacun.tin, mFont8, Brushes.Black, Column, CurrentY, CenterStr)
+        CurrentY += mFontHeight
         ' Names of 41 to 159 characters are split into two to four centered lines; 40 characters
         ' or fewer, or 160 and more, print whole on one line and may run past the paper edge.
         If ORacun.businessName.Length > 40 And ORacun.businessName.Length < 80 Then
             Dim F40 As String = ORacun.businessName.Substring(0, 39)
             Dim R40 As String = ORacun.businessName.Substring(39)
-            e.Graphics.DrawString(F40, mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
-            mFont10BalckHeight += mFontHeight
-            e.Graphics.DrawString(R40, mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
-            mFont10BalckHeight += mFontHeight
+            e.Graphics.DrawString(F40, mFont8, Brushes.Black, Column, CurrentY, CenterStr)
+            CurrentY += mFontHeight
+            e.Graphics.DrawString(R40, mFont8, Brushes.Black, Column, CurrentY, CenterStr)
+            CurrentY += mFontHeight
         ElseIf ORacun.businessName.Length > 79 And ORacun.businessName.Length < 120 Then
             Dim F40 As String = ORacun.businessName.Substring(0, 39)
             Dim R40 As String = ORacun.businessName.Substring(39, 39)
             Dim Z40 As String = ORacun.businessName.Substring(78)
-            e.Graphics.DrawString(F40, mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
-            mFont10BalckHeight += mFontHeight
-            e.Graphics.DrawString(R40, mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
-            mFont10BalckHeight += mFontHeight
-            e.Graphics.DrawString(Z40, mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
-            mFont10BalckHeight += mFontHeight
+            e.Graphics.DrawString(F40, mFont8, Brushes.Black, Column, CurrentY, CenterStr)
+            CurrentY += mFontHeight
+            e.Graphics.DrawString(R40, mFont8, Brushes.Black, Column, CurrentY, CenterStr)
+            CurrentY += mFontHeight
+            e.Graphics.DrawString(Z40, mFont8, Brushes.Black, Column, CurrentY, CenterStr)
+            CurrentY += mFontHeight
         ElseIf ORacun.businessName.Length > 119 And ORacun.businessName.Length < 160 Then
             Dim F40 As String = ORacun.businessName.Substring(0, 39)
             Dim R40 As String = ORacun.businessName.Substring(39, 39)
             Dim Z40 As String = ORacun.businessName.Substring(78, 39)
             Dim P40 As String = ORacun.businessName.Substring(117)
-            e.Graphics.DrawString(F40, mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
-            mFont10BalckHeight += mFontHeight
-            e.Graphics.DrawString(R40, mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
-            mFont10BalckHeight += mFontHeight
-            e.Graphics.DrawString(Z40, mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
-            mFont10BalckHeight += mFontHeight
-            e.Graphics.DrawString(P40, mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
-            mFont10BalckHeight += mFontHeight
+            e.Graphics.DrawString(F40, mFont8, Brushes.Black, Column, CurrentY, CenterStr)
+            CurrentY += mFontHeight
+            e.Graphics.DrawString(R40, mFont8, Brushes.Black, Column, CurrentY, CenterStr)
+            CurrentY += mFontHeight
+            e.Graphics.DrawString(Z40, mFont8, Brushes.Black, Column, CurrentY, CenterStr)
+            CurrentY += mFontHeight
+            e.Graphics.DrawString(P40, mFont8, Brushes.Black, Column, CurrentY, CenterStr)
+            CurrentY += mFontHeight
         Else
-            e.Graphics.DrawString(ORacun.businessName, mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
-            mFont10BalckHeight += mFontHeight
+            e.Graphics.DrawString(ORacun.businessName, mFont8, Brushes.Black, Column, CurrentY, CenterStr)
+            CurrentY += mFontHeight
         End If
 
         If ORacun.locationName.Length > 40 And ORacun.locationName.Length < 80 Then
             Dim F40 As String = ORacun.locationName.Substring(0, 39)
             Dim R40 As String = ORacun.locationName.Substring(39)
-            e.Graphics.DrawString(F40, mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
-            mFont10BalckHeight += mFontHeight
-            e.Graphics.DrawString(R40, mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
-            mFont10BalckHeight += mFontHeight
+            e.Graphics.DrawString(F40, mFont8, Brushes.Black, Column, CurrentY, CenterStr)
+            CurrentY += mFontHeight
+            e.Graphics.DrawString(R40, mFont8, Brushes.Black, Column, CurrentY, CenterStr)
+            CurrentY += mFontHeight
         ElseIf ORacun.locationName.Length > 79 And ORacun.locationName.Length < 120 Then
             Dim F40 As String = ORacun.locationName.Substring(0, 39)
             Dim R40 As String = ORacun.locationName.Substring(39, 39)
             Dim Z40 As String = ORacun.locationName.Substring(78)
-            e.Graphics.DrawString(F40, mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
-            mFont10BalckHeight += mFontHeight
-            e.Graphics.DrawString(R40, mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
-            mFont10BalckHeight += mFontHeight
-            e.Graphics.DrawString(Z40, mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
-            mFont10BalckHeight += mFontHeight
+            e.Graphics.DrawString(F40, mFont8, Brushes.Black, Column, CurrentY, CenterStr)
+            CurrentY += mFontHeight
+            e.Graphics.DrawString(R40, mFont8, Brushes.Black, Column, CurrentY, CenterStr)
+            CurrentY += mFontHeight
+            e.Graphics.DrawString(Z40, mFont8, Brushes.Black, Column, CurrentY, CenterStr)
+            CurrentY += mFontHeight
         ElseIf ORacun.locationName.Length > 119 And ORacun.locationName.Length < 160 Then
             Dim F40 As String = ORacun.locationName.Substring(0, 39)
             Dim R40 As String = ORacun.locationName.Substring(39, 39)
             Dim Z40 As String = ORacun.locationName.Substring(78, 39)
             Dim P40 As String = ORacun.locationName.Substring(117)
-            e.Graphics.DrawString(F40, mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
-            mFont10BalckHeight += mFontHeight
-            e.Graphics.DrawString(R40, mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
-            mFont10BalckHeight += mFontHeight
-            e.Graphics.DrawString(Z40, mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
-            mFont10BalckHeight += mFontHeight
-            e.Graphics.DrawString(P40, mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
-            mFont10BalckHeight += mFontHeight
+            e.Graphics.DrawString(F40, mFont8, Brushes.Black, Column, CurrentY, CenterStr)
+            CurrentY += mFontHeight
+            e.Graphics.DrawString(R40, mFont8, Brushes.Black, Column, CurrentY, CenterStr)
+            CurrentY += mFontHeight
+            e.Graphics.DrawString(Z40, mFont8, Brushes.Black, Column, CurrentY, CenterStr)
+            CurrentY += mFontHeight
+            e.Graphics.DrawString(P40, mFont8, Brushes.Black, Column, CurrentY, CenterStr)
+            CurrentY += mFontHeight
         Else
-            e.Graphics.DrawString(ORacun.locationName, mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
-            mFont10BalckHeight += mFontHeight
+            e.Graphics.DrawString(ORacun.locationName, mFont8, Brushes.Black, Column, CurrentY, CenterStr)
+            CurrentY += mFontHeight
         End If
-        e.Graphics.DrawString(ORacun.address, mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
-        mFont10BalckHeight += mFontHeight
+        e.Graphics.DrawString(ORacun.address, mFont8, Brushes.Black, Column, CurrentY, CenterStr)
+        CurrentY += mFontHeight
         ' No advance after the district. Each optional row below advances before drawing, so no
         ' blank line is left when a row is skipped.
-        e.Graphics.DrawString(ORacun.district, mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
+        e.Graphics.DrawString(ORacun.district, mFont8, Brushes.Black, Column, CurrentY, CenterStr)
         If Not String.IsNullOrEmpty(Racun.cashier) Then
-            mFont10BalckHeight += mFontHeight
-            e.Graphics.DrawString("Касир:", mFont8, Brushes.Black, StartX, mFont10BalckHeight)
-            e.Graphics.DrawString(Racun.cashier, mFont8, Brushes.Black, ColumnAlign, mFont10BalckHeight, Sredina)
+            CurrentY += mFontHeight
+            e.Graphics.DrawString("Касир:", mFont8, Brushes.Black, StartX, CurrentY)
+            e.Graphics.DrawString(Racun.cashier, mFont8, Brushes.Black, ColumnAlign, CurrentY, RightStr)
         End If
         If Not String.IsNullOrEmpty(Racun.buyerId) Then
             ' A buyer ID of a single space counts as absent.
             If Racun.buyerId <> " " Then
-                mFont10BalckHeight += mFontHeight
-                e.Graphics.DrawString("ИД купца:", mFont8, Brushes.Black, StartX, mFont10BalckHeight)
-                e.Graphics.DrawString(Racun.buyerId, mFont8, Brushes.Black, ColumnAlign, mFont10BalckHeight, Sredina)
+                CurrentY += mFontHeight
+                e.Graphics.DrawString("ИД купца:", mFont8, Brushes.Black, StartX, CurrentY)
+                e.Graphics.DrawString(Racun.buyerId, mFont8, Brushes.Black, ColumnAlign, CurrentY, RightStr)
             End If
 
         End If
         ' The buyer's optional field prints only on normal and copy invoices.
         If Racun.invoiceType = IT.Normal Or Racun.invoiceType = IT.Copy Then
             If Not String.IsNullOrEmpty(Racun.buyerCostCenterId) Then
-                mFont10BalckHeight += mFontHeight
-                e.Graphics.DrawString("Опционо поље купца:", mFont8, Brushes.Black, StartX, mFont10BalckHeight)
-                e.Graphics.DrawString(Racun.buyerCostCenterId, mFont8, Brushes.Black, ColumnAlign, mFont10BalckHeight, Sredina)
+                CurrentY += mFontHeight
+                e.Graphics.DrawString("Опционо поље купца:", mFont8, Brushes.Black, StartX, CurrentY)
+                e.Graphics.DrawString(Racun.buyerCostCenterId, mFont8, Brushes.Black, ColumnAlign, CurrentY, RightStr)
             End If
         End If
 
         If Not String.IsNullOrEmpty(Racun.invoiceNumber) Then
-            mFont10BalckHeight += mFontHeight
-            e.Graphics.DrawString("ЕСИР број:", mFont8, Brushes.Black, StartX, mFont10BalckHeight)
-            e.Graphics.DrawString(Racun.invoiceNumber, mFont8, Brushes.Black, ColumnAlign, mFont10BalckHeight, Sredina)
+            CurrentY += mFontHeight
+            e.Graphics.DrawString("ЕСИР број:", mFont8, Brushes.Black, StartX, CurrentY)
+            e.Graphics.DrawString(Racun.invoiceNumber, mFont8, Brushes.Black, ColumnAlign, CurrentY, RightStr)
         End If
         ' The ESIR time is shown only for advance sales.
         If Racun.invoiceType = IT.Advance And Racun.transactionType = TT.Sale Then
             If Not String.IsNullOrEmpty(Racun.dateAndTimeOfIssue) Then
-                mFont10BalckHeight += mFontHeight
+                CurrentY += mFontHeight
                 Dim Datum As DateTime = CType(Racun.dateAndTimeOfIssue, DateTime)
                 Dim DatumZam As String = Datum.ToString("dd/MM/yyyy HH:mm:ss")
-                e.Graphics.DrawString("ЕСИР време:", mFont8, Brushes.Black, StartX, mFont10BalckHeight)
-                e.Graphics.DrawString(DatumZam, mFont8, Brushes.Black, ColumnAlign, mFont10BalckHeight, Sredina)
+                e.Graphics.DrawString("ЕСИР време:", mFont8, Brushes.Black, StartX, CurrentY)
+                e.Graphics.DrawString(DatumZam, mFont8, Brushes.Black, ColumnAlign, CurrentY, RightStr)
             End If
         End If
         If Not String.IsNullOrEmpty(Racun.referentDocumentNumber) Then
             If Racun.referentDocumentNumber <> "" Then
-                mFont10BalckHeight += mFontHeight
-                e.Graphics.DrawString("Реф. број :", mFont8, Brushes.Black, StartX, mFont10BalckHeight)
-                e.Graphics.DrawString(Racun.referentDocumentNumber, mFont8, Brushes.Black, ColumnAlign, mFont10BalckHeight, Sredina)
-                mFont10BalckHeight += mFontHeight
+                CurrentY += mFontHeight
+                e.Graphics.DrawString("Реф. број :", mFont8, Brushes.Black, StartX, CurrentY)
+                e.Graphics.DrawString(Racun.referentDocumentNumber, mFont8, Brushes.Black, ColumnAlign, CurrentY, RightStr)
+                CurrentY += mFontHeight
                 ' A reference number requires a parseable reference date. Otherwise this
                 ' conversion throws and the page is not finished.
                 Dim datumRef As DateTime = CType(Racun.referentDocumentDT, DateTime)
                 Dim DatumVrijemeRef As String = datumRef.ToString("dd/MM/yyyy HH:mm:ss")
-                e.Graphics.DrawString("Реф. ДТ:", mFont8, Brushes.Black, StartX, mFont10BalckHeight)
-                e.Graphics.DrawString(DatumVrijemeRef, mFont8, Brushes.Black, ColumnAlign, mFont10BalckHeight, Sredina)
+                e.Graphics.DrawString("Реф. ДТ:", mFont8, Brushes.Black, StartX, CurrentY)
+                e.Graphics.DrawString(DatumVrijemeRef, mFont8, Brushes.Black, ColumnAlign, CurrentY, RightStr)
             End If
         End If
 
-        mFont10BalckHeight += mFontHeight
-        mFont10BalckHeight += mFontHeight
-        e.Graphics.DrawString("------------ " & FiskLabelTrans & " " & FiskLabelTrans1 & " ------------", mFont10, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
-        mFont10BalckHeight += mFontHeight
-        e.Graphics.DrawString("АРТИКЛИ", mFont8, Brushes.Black, StartX, mFont10BalckHeight)
-        mFont10BalckHeight += mFontHeight
-        e.Graphics.DrawString("======================================", mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
-        mFont10BalckHeight += mFontHeight
-        e.Graphics.DrawString("НАЗИВ", mFont8, Brushes.Black, StartX, mFont10BalckHeight)
-        e.Graphics.DrawString("ЦЕНА", mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
-        e.Graphics.DrawString("КОЛ", mFont8, Brushes.Black, ColumnTotal, mFont10BalckHeight, CenterStr)
-        e.Graphics.DrawString("УКУПНО", mFont8, Brushes.Black, ColumnAlign, mFont10BalckHeight, Sredina)
+        CurrentY += mFontHeight
+        CurrentY += mFontHeight
+        e.Graphics.DrawString("------------ " & FiskLabelTrans & " " & FiskLabelTrans1 & " ------------", mFont10, Brushes.Black, Column, CurrentY, CenterStr)
+        CurrentY += mFontHeight
+        e.Graphics.DrawString("АРТИКЛИ", mFont8, Brushes.Black, StartX, CurrentY)
+        CurrentY += mFontHeight
+        e.Graphics.DrawString("======================================", mFont8, Brushes.Black, Column, CurrentY, CenterStr)
+        CurrentY += mFontHeight
+        e.Graphics.DrawString("НАЗИВ", mFont8, Brushes.Black, StartX, CurrentY)
+        e.Graphics.DrawString("ЦЕНА", mFont8, Brushes.Black, Column, CurrentY, CenterStr)
+        e.Graphics.DrawString("КОЛ", mFont8, Brushes.Black, ColumnTotal, CurrentY, CenterStr)
+        e.Graphics.DrawString("УКУПНО", mFont8, Brushes.Black, ColumnAlign, CurrentY, RightStr)
         Dim TotalTrans As Double = 0
         For i1 = 0 To Racun.items.Count - 1
-            mFont10BalckHeight += mFontHeight
+            CurrentY += mFontHeight
             ' For example, name "X" with labels "A" and "B" becomes "X ( A B )".
-            Dim tempStr As String = Racun.items(i1).name & " ("
-            For Each temp1 In Racun.items(i1).labels
-                tempStr += " " & temp1
+            Dim ItemText As String = Racun.items(i1).name & " ("
+            For Each ItemLabel In Racun.items(i1).labels
+                ItemText += " " & ItemLabel
             Next
-            tempStr += " )"
+            ItemText += " )"
             Dim MiddleColumnWidth As Single = Column - StartX - 5
             Dim MiddleColumnWidth2 As Single = ColumnAlign - StartX
-            Dim StringWidth As SizeF = e.Graphics.MeasureString(tempStr, mFont8)
+            Dim StringWidth As SizeF = e.Graphics.MeasureString(ItemText, mFont8)
             ' The name shares the row with the numbers if it measures within the price column or
             ' has at most 17 characters. Longer names wrap across the full width, and their
             ' numbers go on the row below the wrapped text.
-            If StringWidth.Width <= MiddleColumnWidth OrElse tempStr.Length <= 17 Then
-                e.Graphics.DrawString(tempStr, mFont8, Brushes.Black, StartX, mFont10BalckHeight)
-                e.Graphics.DrawString(Racun.items(i1).unitPrice.ToString("n"), mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
-                e.Graphics.DrawString(Racun.items(i1).quantity.ToString("n"), mFont8, Brushes.Black, ColumnTotal, mFont10BalckHeight, CenterStr)
-                e.Graphics.DrawString(Racun.items(i1).totalAmount.ToString("n"), mFont8, Brushes.Black, ColumnAlign, mFont10BalckHeight, Sredina)
+            If StringWidth.Width <= MiddleColumnWidth OrElse ItemText.Length <= 17 Then
+                e.Graphics.DrawString(ItemText, mFont8, Brushes.Black, StartX, CurrentY)
+                e.Graphics.DrawString(Racun.items(i1).unitPrice.ToString("n"), mFont8, Brushes.Black, Column, CurrentY, CenterStr)
+                e.Graphics.DrawString(Racun.items(i1).quantity.ToString("n"), mFont8, Brushes.Black, ColumnTotal, CurrentY, CenterStr)
+                e.Graphics.DrawString(Racun.items(i1).totalAmount.ToString("n"), mFont8, Brushes.Black, ColumnAlign, CurrentY, RightStr)
             Else
                 ' Height 1000 only bounds the wrap area and does not limit how many lines are
                 ' drawn.
-                Dim ProductRect As New RectangleF(StartX, mFont10BalckHeight, MiddleColumnWidth2, 1000)
-                e.Graphics.DrawString(tempStr, mFont8, Brushes.Black, ProductRect)
+                Dim ProductRect As New RectangleF(StartX, CurrentY, MiddleColumnWidth2, 1000)
+                e.Graphics.DrawString(ItemText, mFont8, Brushes.Black, ProductRect)
                 ' Measuring with the same rectangle size gives the wrapped height, so the cursor
                 ' lands just below the last wrapped line.
-                Dim StrCount As SizeF = e.Graphics.MeasureString(tempStr, mFont8, ProductRect.Size)
-                mFont10BalckHeight = CType(mFont10BalckHeight + StrCount.Height, Integer)
-                e.Graphics.DrawString(Racun.items(i1).unitPrice.ToString("n"), mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
-                e.Graphics.DrawString(Racun.items(i1).quantity.ToString("n"), mFont8, Brushes.Black, ColumnTotal, mFont10BalckHeight, CenterStr)
-                e.Graphics.DrawString(Racun.items(i1).totalAmount.ToString("n"), mFont8, Brushes.Black, ColumnAlign, mFont10BalckHeight, Sredina)
+                Dim StrCount As SizeF = e.Graphics.MeasureString(ItemText, mFont8, ProductRect.Size)
+                CurrentY = CType(CurrentY + StrCount.Height, Integer)
+                e.Graphics.DrawString(Racun.items(i1).unitPrice.ToString("n"), mFont8, Brushes.Black, Column, CurrentY, CenterStr)
+                e.Graphics.DrawString(Racun.items(i1).quantity.ToString("n"), mFont8, Brushes.Black, ColumnTotal, CurrentY, CenterStr)
+                e.Graphics.DrawString(Racun.items(i1).totalAmount.ToString("n"), mFont8, Brushes.Black, ColumnAlign, CurrentY, RightStr)
             End If
             ' The printed total is the sum of item totals, not of the payments.
             TotalTrans += Racun.items(i1).totalAmount
         Next
-        mFont10BalckHeight += mFontHeight
-        e.Graphics.DrawString("----------------------------------------", mFont8, Brushes.Black, StartX, mFont10BalckHeight)
-        mFont10BalckHeight += mFontHeight
+        CurrentY += mFontHeight
+        e.Graphics.DrawString("----------------------------------------", mFont8, Brushes.Black, StartX, CurrentY)
+        CurrentY += mFontHeight
         If IsRefund = True Then
-            e.Graphics.DrawString("Укупна рефундација:", mFont8, Brushes.Black, StartX, mFont10BalckHeight)
+            e.Graphics.DrawString("Укупна рефундација:", mFont8, Brushes.Black, StartX, CurrentY)
             ' For refunds, amounts are shown as magnitudes with a minus sign prefixed to the
             ' formatted text.
-            e.Graphics.DrawString("-" & TotalTrans.ToString("n"), mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
+            e.Graphics.DrawString("-" & TotalTrans.ToString("n"), mFont8, Brushes.Black, Column, CurrentY, CenterStr)
         Else
-            e.Graphics.DrawString("Укупан износ:", mFont8, Brushes.Black, StartX, mFont10BalckHeight)
-            e.Graphics.DrawString(TotalTrans.ToString("n"), mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
+            e.Graphics.DrawString("Укупан износ:", mFont8, Brushes.Black, StartX, CurrentY)
+            e.Graphics.DrawString(TotalTrans.ToString("n"), mFont8, Brushes.Black, Column, CurrentY, CenterStr)
         End If
         If FromAvans > 0 Then
-            mFont10BalckHeight += mFontHeight
-            e.Graphics.DrawString("Уплаћен аванс:", mFont8, Brushes.Black, StartX, mFont10BalckHeight)
-            e.Graphics.DrawString(FromAvans.ToString("n"), mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
+            CurrentY += mFontHeight
+            e.Graphics.DrawString("Уплаћен аванс:", mFont8, Brushes.Black, StartX, CurrentY)
+            e.Graphics.DrawString(FromAvans.ToString("n"), mFont8, Brushes.Black, Column, CurrentY, CenterStr)
         End If
         For i1 = 0 To Racun.payment.Count - 1
-            mFont10BalckHeight += mFontHeight
+            CurrentY += mFontHeight
             Dim Nacin As String = "Готовина"
             ' Payment type codes 0 to 6 map to names, and any other code prints as cash.
             If Racun.payment(i1).paymentType = 1 Then Nacin = "Готовина"
@@ -319,80 +319,80 @@ Public Class RacunPrintDoc
             If Racun.payment(i1).paymentType = 5 Then Nacin = "Ваучер"
             If Racun.payment(i1).paymentType = 6 Then Nacin = "Инстант плаћ."
             If Racun.payment(i1).paymentType = 0 Then Nacin = "Други безгот."
-            e.Graphics.DrawString(Nacin, mFont8, Brushes.Black, StartX, mFont10BalckHeight)
+            e.Graphics.DrawString(Nacin, mFont8, Brushes.Black, StartX, CurrentY)
             If IsRefund = True Then
-                e.Graphics.DrawString("-" & Racun.payment(i1).amount.ToString("n"), mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
+                e.Graphics.DrawString("-" & Racun.payment(i1).amount.ToString("n"), mFont8, Brushes.Black, Column, CurrentY, CenterStr)
             Else
-                e.Graphics.DrawString(Racun.payment(i1).amount.ToString("n"), mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
+                e.Graphics.DrawString(Racun.payment(i1).amount.ToString("n"), mFont8, Brushes.Black, Column, CurrentY, CenterStr)
             End If
         Next
-        mFont10BalckHeight += mFontHeight
+        CurrentY += mFontHeight
         ' The change row and its separator appear only when there is positive change to return.
         If CashBack > 0 Then
-            e.Graphics.DrawString("----------------------------------------", mFont8, Brushes.Black, StartX, mFont10BalckHeight)
-            mFont10BalckHeight += mFontHeight
-            e.Graphics.DrawString("Повраћај:", mFont8, Brushes.Black, StartX, mFont10BalckHeight)
-            e.Graphics.DrawString(CashBack.ToString("n"), mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
-            mFont10BalckHeight += mFontHeight
+            e.Graphics.DrawString("----------------------------------------", mFont8, Brushes.Black, StartX, CurrentY)
+            CurrentY += mFontHeight
+            e.Graphics.DrawString("Повраћај:", mFont8, Brushes.Black, StartX, CurrentY)
+            e.Graphics.DrawString(CashBack.ToString("n"), mFont8, Brushes.Black, Column, CurrentY, CenterStr)
+            CurrentY += mFontHeight
         End If
-        e.Graphics.DrawString("======================================", mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
+        e.Graphics.DrawString("======================================", mFont8, Brushes.Black, Column, CurrentY, CenterStr)
         ' Non-fiscal documents (training, copy, pro forma) repeat the "not fiscal" warning before
         ' the tax table.
         If FiskalnaLabel = False Then
-            mFont10BalckHeight += mFontHeight
-            mFont10BalckHeight += mFontHeight
-            e.Graphics.DrawString("ОВО НИЈЕ ФИСКАЛНИ РАЧУН", mFont10, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
-            mFont10BalckHeight += mFontHeight
-            mFont10BalckHeight += mFontHeight
-            e.Graphics.DrawString("======================================", mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
+            CurrentY += mFontHeight
+            CurrentY += mFontHeight
+            e.Graphics.DrawString("ОВО НИЈЕ ФИСКАЛНИ РАЧУН", mFont10, Brushes.Black, Column, CurrentY, CenterStr)
+            CurrentY += mFontHeight
+            CurrentY += mFontHeight
+            e.Graphics.DrawString("======================================", mFont8, Brushes.Black, Column, CurrentY, CenterStr)
         End If
-        mFont10BalckHeight += mFontHeight
-        e.Graphics.DrawString("Ознака", mFont8, Brushes.Black, StartX, mFont10BalckHeight)
-        e.Graphics.DrawString("Име", mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
-        e.Graphics.DrawString("Стопа", mFont8, Brushes.Black, ColumnTotal, mFont10BalckHeight, CenterStr)
-        e.Graphics.DrawString("Порез", mFont8, Brushes.Black, ColumnAlign, mFont10BalckHeight, Sredina)
+        CurrentY += mFontHeight
+        e.Graphics.DrawString("Ознака", mFont8, Brushes.Black, StartX, CurrentY)
+        e.Graphics.DrawString("Име", mFont8, Brushes.Black, Column, CurrentY, CenterStr)
+        e.Graphics.DrawString("Стопа", mFont8, Brushes.Black, ColumnTotal, CurrentY, CenterStr)
+        e.Graphics.DrawString("Порез", mFont8, Brushes.Black, ColumnAlign, CurrentY, RightStr)
         Dim TotalTaxItems As Double = 0
         ' Tax rows and their total come from the authority's response, not from the items.
         For i1 = 0 To ORacun.taxItems.Count - 1
-            mFont10BalckHeight += mFontHeight
-            e.Graphics.DrawString(ORacun.taxItems(i1).label, mFont8, Brushes.Black, StartX, mFont10BalckHeight)
-            e.Graphics.DrawString(ORacun.taxItems(i1).categoryName, mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
-            e.Graphics.DrawString(ORacun.taxItems(i1).rate.ToString("n") & "%", mFont8, Brushes.Black, ColumnTotal, mFont10BalckHeight, CenterStr)
+            CurrentY += mFontHeight
+            e.Graphics.DrawString(ORacun.taxItems(i1).label, mFont8, Brushes.Black, StartX, CurrentY)
+            e.Graphics.DrawString(ORacun.taxItems(i1).categoryName, mFont8, Brushes.Black, Column, CurrentY, CenterStr)
+            e.Graphics.DrawString(ORacun.taxItems(i1).rate.ToString("n") & "%", mFont8, Brushes.Black, ColumnTotal, CurrentY, CenterStr)
             If IsRefund = True Then
-                e.Graphics.DrawString("-" & ORacun.taxItems(i1).amount.ToString("n"), mFont8, Brushes.Black, ColumnAlign, mFont10BalckHeight, Sredina)
+                e.Graphics.DrawString("-" & ORacun.taxItems(i1).amount.ToString("n"), mFont8, Brushes.Black, ColumnAlign, CurrentY, RightStr)
             Else
-                e.Graphics.DrawString(ORacun.taxItems(i1).amount.ToString("n"), mFont8, Brushes.Black, ColumnAlign, mFont10BalckHeight, Sredina)
+                e.Graphics.DrawString(ORacun.taxItems(i1).amount.ToString("n"), mFont8, Brushes.Black, ColumnAlign, CurrentY, RightStr)
             End If
             TotalTaxItems += ORacun.taxItems(i1).amount
         Next
-        mFont10BalckHeight += mFontHeight
-        e.Graphics.DrawString("----------------------------------------", mFont8, Brushes.Black, StartX, mFont10BalckHeight)
-        mFont10BalckHeight += mFontHeight
-        e.Graphics.DrawString("Укупан порез:", mFont8, Brushes.Black, StartX, mFont10BalckHeight)
+        CurrentY += mFontHeight
+        e.Graphics.DrawString("----------------------------------------", mFont8, Brushes.Black, StartX, CurrentY)
+        CurrentY += mFontHeight
+        e.Graphics.DrawString("Укупан порез:", mFont8, Brushes.Black, StartX, CurrentY)
         If IsRefund = True Then
-            e.Graphics.DrawString("-" & TotalTaxItems.ToString("n"), mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
+            e.Graphics.DrawString("-" & TotalTaxItems.ToString("n"), mFont8, Brushes.Black, Column, CurrentY, CenterStr)
         Else
-            e.Graphics.DrawString(TotalTaxItems.ToString("n"), mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
+            e.Graphics.DrawString(TotalTaxItems.ToString("n"), mFont8, Brushes.Black, Column, CurrentY, CenterStr)
         End If
-        mFont10BalckHeight += mFontHeight
-        e.Graphics.DrawString("======================================", mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
-        mFont10BalckHeight += mFontHeight
-        e.Graphics.DrawString("ПФР време:", mFont8, Brushes.Black, StartX, mFont10BalckHeight)
+        CurrentY += mFontHeight
+        e.Graphics.DrawString("======================================", mFont8, Brushes.Black, Column, CurrentY, CenterStr)
+        CurrentY += mFontHeight
+        e.Graphics.DrawString("ПФР време:", mFont8, Brushes.Black, StartX, CurrentY)
         ' CType parses the string with the current culture and throws if the value cannot be read
         ' as a date. The output is always rendered as dd/MM/yyyy HH:mm:ss.
         Dim tempDateTime As DateTime = CType(ORacun.sdcDateTime, DateTime)
         Dim DTT As String = tempDateTime.ToString("dd/MM/yyyy HH:mm:ss")
-        e.Graphics.DrawString(DTT, mFont8, Brushes.Black, ColumnAlign, mFont10BalckHeight, Sredina)
-        mFont10BalckHeight += mFontHeight
-        e.Graphics.DrawString("ПФР бр. рачуна:", mFont8, Brushes.Black, StartX, mFont10BalckHeight)
-        e.Graphics.DrawString(ORacun.invoiceNumber, mFont8, Brushes.Black, ColumnAlign, mFont10BalckHeight, Sredina)
-        mFont10BalckHeight += mFontHeight
-        e.Graphics.DrawString("Бројач рачуна:", mFont8, Brushes.Black, StartX, mFont10BalckHeight)
-        e.Graphics.DrawString(ORacun.invoiceCounter, mFont8, Brushes.Black, ColumnAlign, mFont10BalckHeight, Sredina)
+        e.Graphics.DrawString(DTT, mFont8, Brushes.Black, ColumnAlign, CurrentY, RightStr)
+        CurrentY += mFontHeight
+        e.Graphics.DrawString("ПФР бр. рачуна:", mFont8, Brushes.Black, StartX, CurrentY)
+        e.Graphics.DrawString(ORacun.invoiceNumber, mFont8, Brushes.Black, ColumnAlign, CurrentY, RightStr)
+        CurrentY += mFontHeight
+        e.Graphics.DrawString("Бројач рачуна:", mFont8, Brushes.Black, StartX, CurrentY)
+        e.Graphics.DrawString(ORacun.invoiceCounter, mFont8, Brushes.Black, ColumnAlign, CurrentY, RightStr)
 
-        mFont10BalckHeight += mFontHeight
-        e.Graphics.DrawString("======================================", mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
-        mFont10BalckHeight += mFontHeight
+        CurrentY += mFontHeight
+        e.Graphics.DrawString("======================================", mFont8, Brushes.Black, Column, CurrentY, CenterStr)
+        CurrentY += mFontHeight
         ' The QR code is centered between 0 and ColumnAlign by its bitmap width. Example:
         ' ColumnAlign 245 with a 100-wide bitmap gives 72.5, which rounds to 72. Wide paper adds
         ' 110 to move it into the shifted band, and narrow paper uses a fixed -8.
@@ -406,53 +406,52 @@ Public Class RacunPrintDoc
                 QRx = CType(((ColumnAlign - QRCode.Width) / 2), Integer)
             End If
         End If
-        e.Graphics.DrawImage(QRCode, QRx, mFont10BalckHeight)
+        e.Graphics.DrawImage(QRCode, QRx, CurrentY)
         ' Advances past the image plus one line gap so the following text does not overlap the
         ' code.
-        mFont10BalckHeight += QRCode.Height + mFontHeight
+        CurrentY += QRCode.Height + mFontHeight
         ' A signature line is printed only on a copy of a refund.
         If Racun.invoiceType = IT.Copy And IsRefund = True Then
-            mFont10BalckHeight += mFontHeight
-            mFont10BalckHeight += mFontHeight
-            mFont10BalckHeight += mFontHeight
-            mFont10BalckHeight += mFontHeight
-            e.Graphics.DrawString("Потпис купца:_____________________", mFont10, Brushes.Black, StartX, mFont10BalckHeight)
-            mFont10BalckHeight += mFontHeight
-            mFont10BalckHeight += mFontHeight
+            CurrentY += mFontHeight
+            CurrentY += mFontHeight
+            CurrentY += mFontHeight
+            CurrentY += mFontHeight
+            e.Graphics.DrawString("Потпис купца:_____________________", mFont10, Brushes.Black, StartX, CurrentY)
+            CurrentY += mFontHeight
+            CurrentY += mFontHeight
         End If
         ' Fiscal receipts close with the end label, while non-fiscal ones repeat the "not fiscal"
         ' header.
         If FiskalnaLabel = True Then
-            e.Graphics.DrawString(FiskLabelEnd, mFont10, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
+            e.Graphics.DrawString(FiskLabelEnd, mFont10, Brushes.Black, Column, CurrentY, CenterStr)
         Else
-            e.Graphics.DrawString(FiskLabel, mFont10, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
+            e.Graphics.DrawString(FiskLabel, mFont10, Brushes.Black, Column, CurrentY, CenterStr)
         End If
-        mFont10BalckHeight += mFontHeight
-        mFont10BalckHeight += mFontHeight
-        e.Graphics.DrawString("-------------------------------------------------------", mFont10, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
-        ' NOVA LOGIKA INFORMACIJA O KLIJENTU
+        CurrentY += mFontHeight
+        CurrentY += mFontHeight
+        e.Graphics.DrawString("-------------------------------------------------------", mFont10, Brushes.Black, Column, CurrentY, CenterStr)
         If _client IsNot Nothing AndAlso Not String.IsNullOrWhiteSpace(_client.Naziv) AndAlso Not String.IsNullOrWhiteSpace(_client.Pib) Then
-            mFont10BalckHeight += mFont10.Height + 2 ' Manji razmak za odvajanje
-            e.Graphics.DrawString("===ПОДАЦИ КЛИЈЕНТА===", mFont10, Brushes.Black, Column, mFont10BalckHeight, CenterStr) ' Podatak o klijentu
-            mFont10BalckHeight += mFont10.Height + 2
-            e.Graphics.DrawString("Назив: " & _client.Naziv, mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
-            mFont10BalckHeight += mFont10.Height + 2
+            CurrentY += mFont10.Height + 2 ' Manji razmak za odvajanje
+            e.Graphics.DrawString("===ПОДАЦИ КЛИЈЕНТА===", mFont10, Brushes.Black, Column, CurrentY, CenterStr) ' Podatak o klijentu
+            CurrentY += mFont10.Height + 2
+            e.Graphics.DrawString("Назив: " & _client.Naziv, mFont8, Brushes.Black, Column, CurrentY, CenterStr)
+            CurrentY += mFont10.Height + 2
             If Not String.IsNullOrWhiteSpace(_client.Adresa) Then
-                e.Graphics.DrawString("Адреса: " & _client.Adresa, mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
-                mFont10BalckHeight += mFont10.Height + 2
+                e.Graphics.DrawString("Адреса: " & _client.Adresa, mFont8, Brushes.Black, Column, CurrentY, CenterStr)
+                CurrentY += mFont10.Height + 2
             End If
             If Not String.IsNullOrWhiteSpace(_client.Pib) Then
-                e.Graphics.DrawString("ПИБ/ЈМБГ: " & _client.Pib, mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr)
-                mFont10BalckHeight += mFont10.Height + 2
+                e.Graphics.DrawString("ПИБ/ЈМБГ: " & _client.Pib, mFont8, Brushes.Black, Column, CurrentY, CenterStr)
+                CurrentY += mFont10.Height + 2
             End If
             If Not String.IsNullOrWhiteSpace(_client.Mbr) Then
-                e.Graphics.DrawString("Матични број (МБР): " & _client.Mbr, mFont8, Brushes.Black, Column, mFont10BalckHeight, CenterStr) ' Dodani MBR
-                mFont10BalckHeight += mFont10.Height + 2
+                e.Graphics.DrawString("Матични број (МБР): " & _client.Mbr, mFont8, Brushes.Black, Column, CurrentY, CenterStr)
+                CurrentY += mFont10.Height + 2
             End If
         End If
         mFont8.Dispose()
         mFont10.Dispose()
-        Sredina.Dispose()
+        RightStr.Dispose()
         CenterStr.Dispose()
     End Sub
 End Class
