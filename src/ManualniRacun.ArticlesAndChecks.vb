@@ -277,7 +277,7 @@ Partial Public Class ManualniRacun
     End Function
     Private Function CheckDataArticleTable() As Boolean
         If DataArtikla.Rows.Count < 1 Then
-            MessageBox.Show(TextConversion.Translate("Još ne postoji proizvod u tabeli", Nothing), TextConversion.Translate("Prazna tabela", Nothing), MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+            MessageBox.Show(TextConversion.Translate("Još ne postoji proizvod u tabeli"), TextConversion.Translate("Prazna tabela"), MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
             Return False
         Else
             Return True
@@ -288,7 +288,7 @@ Partial Public Class ManualniRacun
             Return
         End If
         If DataArtikla.SelectedRows.Count = 0 Then
-            MessageBox.Show(TextConversion.Translate("Za modifikaciju proizvoda kliknite na proizvod u tabeli", Nothing), TextConversion.Translate("Modifikacija unetog proizvoda", Nothing), MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+            MessageBox.Show(TextConversion.Translate("Za modifikaciju proizvoda kliknite na proizvod u tabeli"), TextConversion.Translate("Modifikacija unetog proizvoda"), MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
         Else
             Dim row As DataGridViewRow = DataArtikla.SelectedRows(0)
             Using mod_Art As New ArtMod
@@ -321,9 +321,9 @@ Partial Public Class ManualniRacun
             Return
         End If
         If DataArtikla.SelectedRows.Count = 0 Then
-            MessageBox.Show(TextConversion.Translate("Za brisanje artikla kliknite na proizvod u tabeli", Nothing), TextConversion.Translate("Modifikacija unetog proizvoda", Nothing), MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+            MessageBox.Show(TextConversion.Translate("Za brisanje artikla kliknite na proizvod u tabeli"), TextConversion.Translate("Modifikacija unetog proizvoda"), MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
         Else
-            Dim dr As DialogResult = MessageBox.Show(TextConversion.Translate("Da li ste sigurni da želite izbrisati izabranu stavku sa liste?", Nothing), TextConversion.Translate("Brisanje stavke", Nothing), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
+            Dim dr As DialogResult = MessageBox.Show(TextConversion.Translate("Da li ste sigurni da želite izbrisati izabranu stavku sa liste?"), TextConversion.Translate("Brisanje stavke"), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
             If dr = DialogResult.Yes Then
                 ' The row removed is the one holding the current cell.
                 Dim SelIndex As Integer = Me.DataArtikla.CurrentCell.RowIndex
@@ -349,14 +349,14 @@ Partial Public Class ManualniRacun
                                     New List(Of String) From {
                                         CurrentClient.Naziv,
                                         If(String.IsNullOrWhiteSpace(CurrentClient.Adresa), Nothing, CurrentClient.Adresa),
-                                        TextConversion.Translate("PIB/JMBG: ", Nothing) + CurrentClient.Pib,
-                                        If(String.IsNullOrWhiteSpace(CurrentClient.Mbr), Nothing, TextConversion.Translate("MBR: ", Nothing) + CurrentClient.Mbr)
+                                        TextConversion.Translate("PIB/JMBG: ") + CurrentClient.Pib,
+                                        If(String.IsNullOrWhiteSpace(CurrentClient.Mbr), Nothing, TextConversion.Translate("MBR: ") + CurrentClient.Mbr)
                                     }.Where(Function(x) Not String.IsNullOrWhiteSpace(x)))
 
                     TxtKupacId.Text = CurrentClient.Pib
 
-                    MessageBox.Show(TextConversion.Translate("Molim vas odredite tip identifikacije (PIB ili JMBG) kupca, odnosno klijenta.", Nothing),
-                                    TextConversion.Translate("Izbor tipa identifikacije klijenta", Nothing), MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(TextConversion.Translate("Molim vas odredite tip identifikacije (PIB ili JMBG) kupca, odnosno klijenta."),
+                                    TextConversion.Translate("Izbor tipa identifikacije klijenta"), MessageBoxButtons.OK, MessageBoxIcon.Information)
 
                     ' Opens the ID type list so the cashier must choose PIB or JMBG for the filled ID.
                     CBIdSifra.DroppedDown = True

@@ -637,7 +637,7 @@ Partial Public Class ManualniRacun
     ''' </summary>
     Private Sub TxtNazivRadnika_Leave(sender As Object, e As EventArgs) Handles TxtNazivRadnika.Leave
         If TextConversion.ContainsCyrillicOrSerbian(TxtNazivRadnika.Text) Then
-            MessageBox.Show($"{TextConversion.Translate("Molimo unesite ime blagajnika alfanumeričkim znakovima ili latiničnim slovima engleskog alfabeta, bez srpskih simbola kao što su 'č', 'ć', 'š', 'đ' i 'ž', jer generator", Nothing)} QR {TextConversion.Translate("koda samo tako može da ga obradi.", Nothing)}", TextConversion.Translate("Latinična slova za ime blagajnika", Nothing), MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            MessageBox.Show($"{TextConversion.Translate("Molimo unesite ime blagajnika alfanumeričkim znakovima ili latiničnim slovima engleskog alfabeta, bez srpskih simbola kao što su 'č', 'ć', 'š', 'đ' i 'ž', jer generator")} QR {TextConversion.Translate("koda samo tako može da ga obradi.")}", TextConversion.Translate("Latinična slova za ime blagajnika"), MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End If
     End Sub
 

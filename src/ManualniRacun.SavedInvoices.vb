@@ -95,8 +95,8 @@ Partial Public Class ManualniRacun
     Private Sub SavePictureBox_Click(sender As Object, e As EventArgs) Handles SavePictureBox.Click
         ' Confirm with the user before saving
         Dim result As DialogResult = MessageBox.Show(
-            Translate("Da li želite snimiti neizdati račun za kasniju upotrebu?", Nothing),
-            Translate("Opcija snimanja", Nothing),
+            Translate("Da li želite snimiti neizdati račun za kasniju upotrebu?"),
+            Translate("Opcija snimanja"),
             MessageBoxButtons.YesNo,
             MessageBoxIcon.Question
         )
@@ -117,8 +117,8 @@ Partial Public Class ManualniRacun
                 ' Save form state to the file
                 SaveFormState(saveFileDialog.FileName)
                 MessageBox.Show(
-                    Translate("Snimanje računa za kasniju upotrebu uspešan.", Nothing),
-                    Translate("Uspešno snimanje", Nothing),
+                    Translate("Snimanje računa za kasniju upotrebu uspešan."),
+                    Translate("Uspešno snimanje"),
                     MessageBoxButtons.OK,
                     MessageBoxIcon.Information
                 )
@@ -126,8 +126,8 @@ Partial Public Class ManualniRacun
         Catch
             ' Error handling
             MessageBox.Show(
-                Translate("Greška tokom snimanja.", Nothing),
-                Translate("Greška", Nothing),
+                Translate("Greška tokom snimanja."),
+                Translate("Greška"),
                 MessageBoxButtons.OK,
                 MessageBoxIcon.Error
             )
@@ -139,8 +139,8 @@ Partial Public Class ManualniRacun
         ' Confirm with the user before loading
         Dim result As DialogResult = MessageBox.Show(
             Translate("Da li želite učitati ranije snimljeni račun?" & vbCrLf & vbCrLf &
-                      "PAŽNJA! Učitavanje će prepisati trenutno ispunjene podatke!", Nothing),
-            Translate("Učitavanje ranijeg računa", Nothing),
+                      "PAŽNJA! Učitavanje će prepisati trenutno ispunjene podatke!"),
+            Translate("Učitavanje ranijeg računa"),
             MessageBoxButtons.YesNo,
             MessageBoxIcon.Question
         )
@@ -156,8 +156,8 @@ Partial Public Class ManualniRacun
                 ' Load form state from the chosen file
                 LoadFormState(openFileDialog.FileName)
                 MessageBox.Show(
-                    Translate("Učitavanje ranije snimljenog računa uspešan.", Nothing),
-                    Translate("Uspešno učitavanje", Nothing),
+                    Translate("Učitavanje ranije snimljenog računa uspešan."),
+                    Translate("Uspešno učitavanje"),
                     MessageBoxButtons.OK,
                     MessageBoxIcon.Information
                 )
@@ -165,8 +165,8 @@ Partial Public Class ManualniRacun
         Catch
             ' Error handling
             MessageBox.Show(
-                Translate("Greška tokom učitavanja.", Nothing),
-                Translate("Greška", Nothing),
+                Translate("Greška tokom učitavanja."),
+                Translate("Greška"),
                 MessageBoxButtons.OK,
                 MessageBoxIcon.Error
             )
