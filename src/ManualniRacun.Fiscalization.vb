@@ -46,11 +46,11 @@ Partial Public Class ManualniRacun
             Req.buyerCostCenterId = subs(0) & ": " & TxtKupacDoc.Text
         End If
 
-        If RBPromet.Checked = True Then Req.invoiceType = 0
-        If RBPred.Checked = True Then Req.invoiceType = 1
-        If RBKopija.Checked = True Then Req.invoiceType = 2
-        If RBObuka.Checked = True Then Req.invoiceType = 3
-        If RBAvans.Checked = True Then Req.invoiceType = 4
+        If RBPromet.Checked = True Then Req.invoiceType = IT.Normal
+        If RBPred.Checked = True Then Req.invoiceType = IT.ProForma
+        If RBKopija.Checked = True Then Req.invoiceType = IT.Copy
+        If RBObuka.Checked = True Then Req.invoiceType = IT.Training
+        If RBAvans.Checked = True Then Req.invoiceType = IT.Advance
 
         'Without registration, issue the invoice as training
         If AppSettings.IsProgramRegistered = False Then
@@ -59,8 +59,8 @@ Partial Public Class ManualniRacun
             Req.invoiceType = 3
         End If
 
-        If RBProdaja.Checked = True Then Req.transactionType = 0
-        If RBRefund.Checked = True Then Req.transactionType = 1
+        If RBProdaja.Checked = True Then Req.transactionType = TT.Sale
+        If RBRefund.Checked = True Then Req.transactionType = TT.Refund
 
         If TxtRefDocBr.Text = "" Then
         Else
