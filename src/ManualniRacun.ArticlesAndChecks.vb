@@ -9,7 +9,7 @@ Partial Public Class ManualniRacun
         If Asc(e.KeyChar) = 13 Then
             BtnNaplati.Focus()
         End If
-        Dim de As New Regex("[0-9.,]")
+        Dim regexPrice As New Regex("[0-9.,]")
         If e.KeyChar = "." Or e.KeyChar = "," Then
             ' Both '.' and ',' become the configured separator before the character filter runs.
             e.KeyChar = separator
@@ -17,7 +17,7 @@ Partial Public Class ManualniRacun
         ' Backspace is always let through. Other keys must be a digit, '.' or ','. Repeated
         ' separators are not blocked, and IsValidSum counts text it cannot parse as 0.
         If Not Asc(e.KeyChar) = 8 Then
-            If Not de.Matches(e.KeyChar.ToString).Count = 1 Then
+            If Not regexPrice.Matches(e.KeyChar.ToString).Count = 1 Then
                 e.Handled = True
             End If
         End If
@@ -27,12 +27,12 @@ Partial Public Class ManualniRacun
         If Asc(e.KeyChar) = 13 Then
             BtnNaplati.Focus()
         End If
-        Dim de As New Regex("[0-9.,]")
+        Dim regexPrice As New Regex("[0-9.,]")
         If e.KeyChar = "." Or e.KeyChar = "," Then
             e.KeyChar = separator
         End If
         If Not Asc(e.KeyChar) = 8 Then
-            If Not de.Matches(e.KeyChar.ToString).Count = 1 Then
+            If Not regexPrice.Matches(e.KeyChar.ToString).Count = 1 Then
                 e.Handled = True
             End If
         End If
@@ -42,12 +42,12 @@ Partial Public Class ManualniRacun
         If Asc(e.KeyChar) = 13 Then
             BtnNaplati.Focus()
         End If
-        Dim de As New Regex("[0-9.,]")
+        Dim regexPrice As New Regex("[0-9.,]")
         If e.KeyChar = "." Or e.KeyChar = "," Then
             e.KeyChar = separator
         End If
         If Not Asc(e.KeyChar) = 8 Then
-            If Not de.Matches(e.KeyChar.ToString).Count = 1 Then
+            If Not regexPrice.Matches(e.KeyChar.ToString).Count = 1 Then
                 e.Handled = True
             End If
         End If
@@ -57,12 +57,12 @@ Partial Public Class ManualniRacun
         If Asc(e.KeyChar) = 13 Then
             BtnNaplati.Focus()
         End If
-        Dim de As New Regex("[0-9.,]")
+        Dim regexPrice As New Regex("[0-9.,]")
         If e.KeyChar = "." Or e.KeyChar = "," Then
             e.KeyChar = separator
         End If
         If Not Asc(e.KeyChar) = 8 Then
-            If Not de.Matches(e.KeyChar.ToString).Count = 1 Then
+            If Not regexPrice.Matches(e.KeyChar.ToString).Count = 1 Then
                 e.Handled = True
             End If
         End If
@@ -549,7 +549,7 @@ Partial Public Class ManualniRacun
     ''' </summary>
     Public Function IsValidSum() As Boolean
         Dim RezIsValid As Boolean = True
-        Dim SumIsValid As Double
+        Dim PaymentSum As Double
         Dim ValueUkupNapl As Double = 0
         Dim ValueGotovina As Double = 0
         Dim ValueKartica As Double = 0
@@ -625,25 +625,25 @@ Partial Public Class ManualniRacun
         End Try
         ' The advance counts toward payment like any other method. The sum is rounded to two
         ' decimals, as the total is, so that 10,10 + 20,20 equals 30,30 exactly.
-        SumIsValid = Math.Round(ValueGotovina + ValueKartica + ValueVirman + ValueVoucer + ValueInstant + ValueDrugi + ValueCek + ValueAvans, 2)
+        PaymentSum = Math.Round(ValueGotovina + ValueKartica + ValueVirman + ValueVoucer + ValueInstant + ValueDrugi + ValueCek + ValueAvans, 2)
         ' Underpayment is invalid whatever the receipt type. Overpayment is allowed only for sales
         ' with cash, where it becomes change.
-        If SumIsValid < ValueUkupNapl Then
+        If PaymentSum < ValueUkupNapl Then
             RezIsValid = False
         End If
         If RBRefund.Checked Then
             CashBackTextLabel.Visible = False
             CashBackValueLabel.Visible = False
             ' A refund must match the total exactly, and no change is shown.
-            If Not SumIsValid = ValueUkupNapl Then
+            If Not PaymentSum = ValueUkupNapl Then
                 RezIsValid = False
             End If
         ElseIf RBProdaja.Checked Then
             If ValueGotovina > 0.0 Then
-                If SumIsValid > ValueUkupNapl Then
+                If PaymentSum > ValueUkupNapl Then
                     ' Change uses a comma whatever the culture, e.g. total 950 with 1000 cash
                     ' shows "50,00 RSD".
-                    CashBackValueLabel.Text = Math.Round(SumIsValid - ValueUkupNapl,
+                    CashBackValueLabel.Text = Math.Round(PaymentSum - ValueUkupNapl,
                         2).ToString("F", System.Globalization.CultureInfo.InvariantCulture).Replace(".", ",") & " RSD"
                     CashBackTextLabel.Visible = True
                     CashBackValueLabel.Visible = True
@@ -653,7 +653,7 @@ Partial Public Class ManualniRacun
             Else
                 HideCashBack()
                 ' A sale without cash must be paid exactly.
-                If Not SumIsValid = ValueUkupNapl Then
+                If Not PaymentSum = ValueUkupNapl Then
                     RezIsValid = False
                 End If
             End If

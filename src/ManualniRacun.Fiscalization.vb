@@ -101,10 +101,10 @@ Partial Public Class ManualniRacun
             ' Each character of the labels cell becomes its own label, so "AB" yields "A" and "B",
             ' and a label longer than one character cannot survive this split. The cell must hold
             ' a value, because ToString is called on it directly.
-            Dim MArry() As Char = DataArtikla.Rows(i).Cells(4).Value.ToString().ToCharArray()
+            Dim LabelChars() As Char = DataArtikla.Rows(i).Cells(4).Value.ToString().ToCharArray()
 
-            If MArry.Count > 0 Then
-                For Each c As Char In MArry
+            If LabelChars.Count > 0 Then
+                For Each c As Char In LabelChars
                     Item.labels.Add(CStr(c))
                 Next
             End If
@@ -243,7 +243,7 @@ Partial Public Class ManualniRacun
     ''' leaves -200, so 200 is returned; an exact or short payment returns 0.
     ''' </summary>
     Public Function CashBackCalc() As Double
-        Dim NojeNap As Double = 0
+        Dim CashBack As Double = 0
         ' The total is written with a comma decimal at 494, so this conversion relies on the
         ' current culture reading a comma as the decimal point. A non-numeric total throws.
         Dim Povrati As Double = TxtUkupNapl.Text
@@ -256,11 +256,11 @@ Partial Public Class ManualniRacun
         If CheckDrugi.Checked = True Then If TxtDrugi.Text <> "" Then Povrati -= TxtDrugi.Text
 
         If Povrati < 0 Then
-            NojeNap = Math.Abs(Povrati)
-            NojeNap = Math.Round(NojeNap, 2)
+            CashBack = Math.Abs(Povrati)
+            CashBack = Math.Round(CashBack, 2)
         End If
 
-        Return NojeNap
+        Return CashBack
     End Function
 
     Private Sub BtnNaplati_Click(sender As Object, e As EventArgs) Handles BtnNaplati.Click
