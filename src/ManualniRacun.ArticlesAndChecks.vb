@@ -290,7 +290,6 @@ Partial Public Class ManualniRacun
         If DataArtikla.SelectedRows.Count = 0 Then
             MessageBox.Show(TextConversion.Translate("Za modifikaciju proizvoda kliknite na proizvod u tabeli"), TextConversion.Translate("Modifikacija unetog proizvoda"), MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
         Else
-            Dim row As DataGridViewRow = DataArtikla.SelectedRows(0)
             Using mod_Art As New ArtMod
                 If Not DataArtikla.SelectedRows(0).Cells(0).Value Is DBNull.Value Then
                     mod_Art.Barcode = CType(DataArtikla.SelectedRows(0).Cells(0).Value, String)

@@ -4,8 +4,6 @@ Imports System.IO
 Partial Public Class ManualniRacun
     Inherits System.Windows.Forms.Form
 
-    'Required by the Windows Form Designer
-
     Public BrRac As Integer = 1
     ''' <summary>
     ''' Read once at construction, so a later culture change is not picked up.

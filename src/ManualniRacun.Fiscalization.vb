@@ -62,8 +62,7 @@ Partial Public Class ManualniRacun
         If RBProdaja.Checked = True Then Req.transactionType = TT.Sale
         If RBRefund.Checked = True Then Req.transactionType = TT.Refund
 
-        If TxtRefDocBr.Text = "" Then
-        Else
+        If TxtRefDocBr.Text <> "" Then
             Req.referentDocumentNumber = TxtRefDocBr.Text
             ' With the invariant format info the slashes stay literal slashes and the clock is
             ' 24-hour, whatever the machine's culture.
@@ -244,7 +243,7 @@ Partial Public Class ManualniRacun
     ''' </summary>
     Public Function CashBackCalc() As Double
         Dim CashBack As Double = 0
-        ' The total is written with a comma decimal at 494, so this conversion relies on the
+        ' The total is written with a comma decimal in RefreshRacun, so this conversion relies on the
         ' current culture reading a comma as the decimal point. A non-numeric total throws.
         Dim Povrati As Double = TxtUkupNapl.Text
         If CheckGotovina.Checked = True Then If TxtGotovina.Text <> "" Then Povrati -= TxtGotovina.Text
@@ -557,8 +556,7 @@ Partial Public Class ManualniRacun
             End If
 
             TxtUkupNapl.Text = FormTransfer.InvoiceSum.ToString("F", System.Globalization.CultureInfo.InvariantCulture).Replace(".", ",")
-            Dim Artikli As New List(Of Item)
-            Artikli = FormTransfer.SentInvoice.items
+            Dim Artikli As List(Of Item) = FormTransfer.SentInvoice.items
             Dim UkupCheck As Double = 0
             Dim PromenaNovca As Double = 0
 

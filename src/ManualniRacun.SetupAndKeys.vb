@@ -2,17 +2,12 @@ Imports System.IO
 Imports System.Text.RegularExpressions
 Imports KasaMiddle.RPData
 Imports KasaMiddle.LanguageSet
-Imports KasaMiddle.LogData
-Imports KasaMiddle.IdentificationData
-Imports KasaMiddle.SharedMethods
-Imports KasaMiddle.InvoiceExtensions
 Imports KasaMiddle.IniFile
 Imports KasaMiddle.AppSettings
 Imports KasaMiddle.ClientData
 Imports Newtonsoft.Json
 Imports System.Net.Http
 Imports Newtonsoft.Json.Linq
-Imports PdfiumViewer
 Imports System.Drawing.Imaging
 Imports KasaMiddle.TransMsgBox
 
@@ -378,7 +373,7 @@ Partial Public Class ManualniRacun
     End Sub
 
     Private Sub TxtNazivRadnika_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtNazivRadnika.KeyPress
-        If (Asc(e.KeyChar)) = 13 Then
+        If Asc(e.KeyChar) = 13 Then
             SetFocus()
         End If
     End Sub
@@ -400,25 +395,25 @@ Partial Public Class ManualniRacun
     End Sub
 
     Private Sub TxtKupacId_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtKupacId.KeyPress
-        If (Asc(e.KeyChar)) = 13 Then
+        If Asc(e.KeyChar) = 13 Then
             TxtKupacDoc.Focus()
         End If
     End Sub
 
     Private Sub TxtKupacDoc_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtKupacDoc.KeyPress
-        If (Asc(e.KeyChar)) = 13 Then
+        If Asc(e.KeyChar) = 13 Then
             TxtRefDocBr.Focus()
         End If
     End Sub
 
     Private Sub TxtRefDocBr_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtRefDocBr.KeyPress
-        If (Asc(e.KeyChar)) = 13 Then
+        If Asc(e.KeyChar) = 13 Then
             DateTimePickerRefDocDt.Focus()
         End If
     End Sub
 
     Private Sub DateTimePickerRefDocDt_KeyPress(sender As Object, e As KeyPressEventArgs) Handles DateTimePickerRefDocDt.KeyPress
-        If (Asc(e.KeyChar)) = 13 Then
+        If Asc(e.KeyChar) = 13 Then
             SetFocus()
         End If
     End Sub
@@ -459,7 +454,7 @@ Partial Public Class ManualniRacun
 
         ' Enter moves to the quantity field. Char 13 is not in [0-9.,], so the keypress is then
         ' marked Handled.
-        If (Asc(e.KeyChar)) = 13 Then
+        If Asc(e.KeyChar) = 13 Then
             Txtkol.Focus()
         End If
 
