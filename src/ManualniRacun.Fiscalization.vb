@@ -303,7 +303,7 @@ Partial Public Class ManualniRacun
             TxtAvans.BackColor = Color.WhiteSmoke
         End If
 
-        DatePickerAvailablity()
+        DatePickerAvailability()
 
     End Sub
 
@@ -640,7 +640,7 @@ Partial Public Class ManualniRacun
     End Sub
 
     Private Sub RBProdaja_CheckedChanged(sender As Object, e As EventArgs) Handles RBProdaja.CheckedChanged
-        DatePickerAvailablity()
+        DatePickerAvailability()
 
         If RBProdaja.Checked Then
             IsValidSum()
@@ -649,29 +649,29 @@ Partial Public Class ManualniRacun
     End Sub
 
     Private Sub RBRefund_CheckedChanged(sender As Object, e As EventArgs) Handles RBRefund.CheckedChanged
-        DatePickerAvailablity()
+        DatePickerAvailability()
 
         HideCashBack()
 
     End Sub
 
     Private Sub RBPromet_CheckedChanged(sender As Object, e As EventArgs) Handles RBPromet.CheckedChanged
-        DatePickerAvailablity()
+        DatePickerAvailability()
 
     End Sub
 
     Private Sub RBPred_CheckedChanged(sender As Object, e As EventArgs) Handles RBPred.CheckedChanged
-        DatePickerAvailablity()
+        DatePickerAvailability()
 
     End Sub
 
     Private Sub RBKopija_CheckedChanged(sender As Object, e As EventArgs) Handles RBKopija.CheckedChanged
-        DatePickerAvailablity()
+        DatePickerAvailability()
 
     End Sub
 
     Private Sub RBObuka_CheckedChanged(sender As Object, e As EventArgs) Handles RBObuka.CheckedChanged
-        DatePickerAvailablity()
+        DatePickerAvailability()
 
     End Sub
 

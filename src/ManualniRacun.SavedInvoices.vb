@@ -38,7 +38,7 @@ Partial Public Class ManualniRacun
         IsValidSum()
     End Sub
 
-    Private Sub DatePickerAvailablity()
+    Private Sub DatePickerAvailability()
 
         ' Reference document number and date are needed for a refund, or for a sale that is a copy
         ' or an advance; every other combination disables both fields.

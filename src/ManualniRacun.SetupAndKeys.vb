@@ -47,7 +47,7 @@ Partial Public Class ManualniRacun
             ListLabels.SelectedIndex = 0
         End If
 
-        DatePickerAvailablity()
+        DatePickerAvailability()
 
         ' Until the client table is updated, client selection is disabled and the text box shows a
         ' placeholder instead.
@@ -261,7 +261,7 @@ Partial Public Class ManualniRacun
 
         ' These strings are passed through Translate only when added below. The lookup key is the
         ' whole string, code prefix included.
-        Dim detailsLables() As String = {"20: Broj SNPDV",
+        Dim detailsLabels() As String = {"20: Broj SNPDV",
                                          "21: Broj LNPDV",
                                          "30: Broj PPO - PDV",
                                          "31: Broj ZPPO - PDV",
@@ -279,7 +279,7 @@ Partial Public Class ManualniRacun
 
         CBIdDoc.Items.Clear()
 
-        For Each labela In detailsLables
+        For Each labela In detailsLabels
             CBIdDoc.Items.Add(Translate(labela))
         Next
 
