@@ -63,8 +63,8 @@ Public Class RacunPrintDoc
             mFontHeight = mFont10.Height
         End If
         Dim FiskLabel As String = "======= ФИСКАЛНИ РАЧУН ======="
-        Dim FiskLabelTrans As String = "ПРОМЕТ"
-        Dim FiskLabelTrans1 As String = "ПРОДАЈА"
+        Dim FiskLabelInvType As String = "ПРОМЕТ"
+        Dim FiskLabelTransType As String = "ПРОДАЈА"
         Dim FiskLabelEnd As String = "==== КРАЈ ФИСКАЛНОГ РАЧУНА ===="
         Dim FiskalnaLabel As Boolean = True
         Dim Chars() As Char
@@ -75,34 +75,34 @@ Public Class RacunPrintDoc
         Chars = ORacun.invoiceCounterExtension.ToCharArray
         If Chars(0) = "П" Then
             FiskLabel = "======= ФИСКАЛНИ РАЧУН ======="
-            FiskLabelTrans = "ПРОМЕТ"
+            FiskLabelInvType = "ПРОМЕТ"
             FiskalnaLabel = True
         End If
         If Chars(0) = "А" Then
             FiskLabel = "======= ФИСКАЛНИ РАЧУН ======="
-            FiskLabelTrans = "АВАНС"
+            FiskLabelInvType = "АВАНС"
             FiskalnaLabel = True
         End If
         If Chars(0) = "О" Then
             FiskLabel = "=== ОВО НИЈЕ ФИСКАЛНИ РАЧУН ==="
-            FiskLabelTrans = "ОБУКА"
+            FiskLabelInvType = "ОБУКА"
             FiskalnaLabel = False
         End If
         If Chars(0) = "К" Then
             FiskLabel = "=== ОВО НИЈЕ ФИСКАЛНИ РАЧУН ==="
-            FiskLabelTrans = "КОПИЈА"
+            FiskLabelInvType = "КОПИЈА"
             FiskalnaLabel = False
         End If
         If Chars(0) = "Р" Then
             FiskLabel = "=== ОВО НИЈЕ ФИСКАЛНИ РАЧУН ==="
-            FiskLabelTrans = "ПРЕДРАЧУН"
+            FiskLabelInvType = "ПРЕДРАЧУН"
             FiskalnaLabel = False
         End If
         If Chars(1) = "П" Then
-            FiskLabelTrans1 = "ПРОДАЈА"
+            FiskLabelTransType = "ПРОДАЈА"
         End If
         If Chars(1) = "Р" Then
-            FiskLabelTrans1 = "РЕФУНДАЦИЈА"
+            FiskLabelTransType = "РЕФУНДАЦИЈА"
             IsRefund = True
         End If
         Dim RightStr As New StringFormat()
@@ -245,7 +245,7 @@ Public Class RacunPrintDoc
 
         CurrentY += mFontHeight
         CurrentY += mFontHeight
-        e.Graphics.DrawString("------------ " & FiskLabelTrans & " " & FiskLabelTrans1 & " ------------", mFont10, Brushes.Black, Column, CurrentY, CenterStr)
+        e.Graphics.DrawString("------------ " & FiskLabelInvType & " " & FiskLabelTransType & " ------------", mFont10, Brushes.Black, Column, CurrentY, CenterStr)
         CurrentY += mFontHeight
         e.Graphics.DrawString("АРТИКЛИ", mFont8, Brushes.Black, StartX, CurrentY)
         CurrentY += mFontHeight
